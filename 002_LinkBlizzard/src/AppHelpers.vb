@@ -49,7 +49,7 @@ Module AppHelpers
 
         With CType(_Sender, Control)
             .ForeColor = Color.Black
-            .BackColor = AppInfo.ge
+            .BackColor = AppInfo.ButtonHoverBackColor
         End With
     End Sub
     Sub OnButtonMouseLeave( _

@@ -27,18 +27,18 @@ Module DataAccessHelpers
             If IsChIn = False Then
                 If Reverse Then
                     Dim table As Integer = -1
-                    Dim fields(2) As ai.FieldValue
+                    Dim fields(2) As SqlHelpers.SqlParameter
                     Dim ch As String = StringTable.ResolveString(519437793)
                     ' If this query fails, nothing is inserted and 0 is returned.
                     If AppContext.Database.kk(_Channels, ch, StringTable.ResolveString(519406792)) Then
-                        fields(0).kt = StringTable.ResolveString(519417164)
-                        fields(0).ku = chname
-                        fields(1).kt = StringTable.ResolveString(519437570)
+                        fields(0).FieldName = StringTable.ResolveString(519417164)
+                        fields(0).Value = chname
+                        fields(1).FieldName = StringTable.ResolveString(519437570)
                         ' Both numbered fields take the row count plus one: with 4 rows the new
                         ' record gets 5 in each.
-                        fields(1).ku = _Channels.Tables(0).Rows.Count + 1
-                        fields(2).kt = StringTable.ResolveString(519411727)
-                        fields(2).ku = _Channels.Tables(0).Rows.Count + 1
+                        fields(1).Value = _Channels.Tables(0).Rows.Count + 1
+                        fields(2).FieldName = StringTable.ResolveString(519411727)
+                        fields(2).Value = _Channels.Tables(0).Rows.Count + 1
                         ChannelId = AppContext.Database.km(StringTable.ResolveString(519406792), fields)
                     End If
                 End If
@@ -101,12 +101,12 @@ Module DataAccessHelpers
 
         ' Session fields are written only once the row has passed the check above.
         ' StatusUpdateTime stays at its default when the column was null.
-        AppContext.SessionState.adl = StatusInfo
-        AppContext.SessionState.adm = ServerStatus
-        AppContext.SessionState.adn = StatusStartTime
-        AppContext.SessionState.ado = CurrentUsers
-        AppContext.SessionState.adp = UserId
-        AppContext.SessionState.adq = StatusUpdateTime
+        AppContext.SessionState.FirstName = StatusInfo
+        AppContext.SessionState.LastName = ServerStatus
+        AppContext.SessionState.EmailAddress = StatusStartTime
+        AppContext.SessionState.ProfileName = CurrentUsers
+        AppContext.SessionState.UserId = UserId
+        AppContext.SessionState.StatusDate = StatusUpdateTime
 
         ' Ok requires both a reachable server and a successful timestamp update. Every other
         ' outcome reports Offline.
@@ -336,15 +336,15 @@ Module DataAccessHelpers
             End If
 
             'get values
-            AppContext.SessionState.adl = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437671)))
-            AppContext.SessionState.adm = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436951)))
-            AppContext.SessionState.adn = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436934)))
-            AppContext.SessionState.ado = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436969)))
+            AppContext.SessionState.FirstName = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437671)))
+            AppContext.SessionState.LastName = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436951)))
+            AppContext.SessionState.EmailAddress = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436934)))
+            AppContext.SessionState.ProfileName = CStr(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436969)))
             ' The id and time come from different columns than those CheckAccountStatus reads into
             ' the same session fields.
-            AppContext.SessionState.adp = CLng(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437253)))
-            AppContext.SessionState.adq = CDate(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437301)))
-            AppContext.SessionState.adr = CBool(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436882)))
+            AppContext.SessionState.UserId = CLng(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437253)))
+            AppContext.SessionState.StatusDate = CDate(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519437301)))
+            AppContext.SessionState.SocialMediaMode = CBool(_DataSet.Tables(0).Rows(0)(StringTable.ResolveString(519436882)))
 
             Return AppContext.LoginResult.Ok
         Catch myerror As MySqlException
@@ -564,35 +564,35 @@ Module DataAccessHelpers
         ' before, and the status row below is built from them.
         If CID > 0 Then
             'if user successfully created
-            AppContext.SessionState.adl = AccountName
-            AppContext.SessionState.adm = FullName
-            AppContext.SessionState.adn = Country
-            AppContext.SessionState.ado = Region
-            AppContext.SessionState.adp = CID
-            AppContext.SessionState.adq = Now
+            AppContext.SessionState.FirstName = AccountName
+            AppContext.SessionState.LastName = FullName
+            AppContext.SessionState.EmailAddress = Country
+            AppContext.SessionState.ProfileName = Region
+            AppContext.SessionState.UserId = CID
+            AppContext.SessionState.StatusDate = Now
         End If
 
         Dim affrows As Integer = -1
-        Dim data(5) As ai.FieldValue
-        data(0).kt = StringTable.ResolveString(519437671)
-        data(0).ku = AppContext.SessionState.adl
-        data(1).kt = StringTable.ResolveString(519436951)
-        data(1).ku = AppContext.SessionState.adm
-        data(2).kt = StringTable.ResolveString(519436934)
-        data(2).ku = AppContext.SessionState.adn
-        data(3).kt = StringTable.ResolveString(519436969)
+        Dim data(5) As SqlHelpers.SqlParameter
+        data(0).FieldName = StringTable.ResolveString(519437671)
+        data(0).Value = AppContext.SessionState.FirstName
+        data(1).FieldName = StringTable.ResolveString(519436951)
+        data(1).Value = AppContext.SessionState.LastName
+        data(2).FieldName = StringTable.ResolveString(519436934)
+        data(2).Value = AppContext.SessionState.EmailAddress
+        data(3).FieldName = StringTable.ResolveString(519436969)
         ' Region is taken from the parameter, not from the session field filled with it above. The
         ' two differ only when CID is 0.
-        data(3).ku = Region
-        data(4).kt = StringTable.ResolveString(519437019)
-        data(4).ku = AppContext.SessionState.adp
-        data(5).kt = StringTable.ResolveString(519437003)
-        data(5).ku = AppContext.SessionState.adq
-        data(5).kv = True
+        data(3).Value = Region
+        data(4).FieldName = StringTable.ResolveString(519437019)
+        data(4).Value = AppContext.SessionState.UserId
+        data(5).FieldName = StringTable.ResolveString(519437003)
+        data(5).Value = AppContext.SessionState.StatusDate
+        data(5).IsDate = True
         ' A failure here replaces any earlier result, including NameKeyExists and FullNameExists,
         ' with StatusInsertFailed.
         Try
-            affrows = CInt(AppContext.Database.ko(StringTable.ResolveString(519437685), StringTable.ResolveString(519423681), data))
+            affrows = CInt(AppContext.Database.UpdateTable(StringTable.ResolveString(519437685), StringTable.ResolveString(519423681), data))
         Catch ex As Exception
             Return AppContext.InsertResult.StatusInsertFailed
         End Try

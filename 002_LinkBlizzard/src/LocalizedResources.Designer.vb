@@ -3,6 +3,8 @@ Option Explicit On
 
 Imports System
 
+Namespace My.Resources
+
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
 '''</summary>
@@ -40,4 +42,11 @@ Friend Module LocalizedResources
     Friend Sub SetResourceCulture(ByVal value As Global.System.Globalization.CultureInfo)
         resourceCulture = value
     End Sub
+    
+    Friend ReadOnly Property FontFamilyDefault() As String
+        Get
+            Return GetResourceManager().GetString("FontFamilyDefault", resourceCulture)
+        End Get
+    End Property
 End Module
+End Namespace

@@ -40,4 +40,100 @@ Friend Module MessageResources
     Friend Sub SetResourceCulture(ByVal value As Global.System.Globalization.CultureInfo)
         resourceCulture = value
     End Sub
+    
+    Friend ReadOnly Property ExitProgMsg() As String
+        Get
+            Return GetResourceManager().GetString("ExitProgMsg", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property CancelCaption() As String
+        Get
+            Return GetResourceManager().GetString("CancelCaption", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property RegNoFirstName() As String
+        Get
+            Return GetResourceManager().GetString("RegNoFirstName", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property RegNoLastName() As String
+        Get
+            Return GetResourceManager().GetString("RegNoLastName", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property RegNoEmail() As String
+        Get
+            Return GetResourceManager().GetString("RegNoEmail", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property NoPWMsg2() As String
+        Get
+            Return GetResourceManager().GetString("NoPWMsg2", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property InvalidEmailMsg() As String
+        Get
+            Return GetResourceManager().GetString("InvalidEmailMsg", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property ProfileError1() As String
+        Get
+            Return GetResourceManager().GetString("ProfileError1", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property EmailError1() As String
+        Get
+            Return GetResourceManager().GetString("EmailError1", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property EmailCancelledError() As String
+        Get
+            Return GetResourceManager().GetString("EmailCancelledError", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property ProfileNameError() As String
+        Get
+            Return GetResourceManager().GetString("ProfileNameError", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property TrialConfirmA() As String
+        Get
+            Return GetResourceManager().GetString("TrialConfirmA", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property ConfirmRegisterMsg() As String
+        Get
+            Return GetResourceManager().GetString("ConfirmRegisterMsg", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property CancelNewUserMsg() As String
+        Get
+            Return GetResourceManager().GetString("CancelNewUserMsg", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property ContactAdminMsg() As String
+        Get
+            Return GetResourceManager().GetString("ContactAdminMsg", resourceCulture)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property EmailHelpInfoMsg() As String
+        Get
+            Return GetResourceManager().GetString("EmailHelpInfoMsg", resourceCulture)
+        End Get
+    End Property
 End Module

@@ -6,22 +6,22 @@ Friend NotInheritable Class RegistrySetting
     Private sValueName As String
     Private sValueType As String
     Private oValue As Object
-    Public Function GetKeyPath() As String
+    Public Function GetDatabasePath() As String
         Return sKeyPath
     End Function
-    Public Sub SetKeyPath(ByVal KeyPath As String)
+    Public Sub SetDatabasePath(ByVal KeyPath As String)
         sKeyPath = KeyPath
     End Sub
-    Public Function GetSection() As String
+    Public Function GetTableName() As String
         Return sSection
     End Function
-    Public Sub SetSection(ByVal Section As String)
+    Public Sub SetTableName(ByVal Section As String)
         sSection = Section
     End Sub
-    Public Function GetValueName() As String
+    Public Function GetColumnName() As String
         Return sValueName
     End Function
-    Public Sub SetValueName(ByVal ValueName As String)
+    Public Sub SetColumnName(ByVal ValueName As String)
         sValueName = ValueName
     End Sub
     Public Function GetValueType() As String
@@ -30,7 +30,7 @@ Friend NotInheritable Class RegistrySetting
     Public Sub SetValueType(ByVal ValueType As String)
         sValueType = ValueType
     End Sub
-    Public Function GetValue(ByVal DefaultValue As Object) As Object
+    Public Function Load(ByVal DefaultValue As Object) As Object
         If oValue IsNot Nothing Then
             Select Case sValueType
                 Case "String"
@@ -54,7 +54,7 @@ Friend NotInheritable Class RegistrySetting
         End If
         Return Nothing
     End Function
-    Public Sub SetValue(ByVal Value As Object, ByVal Save As Boolean)
+    Public Sub Save(ByVal Value As Object, ByVal Save As Boolean)
         oValue = Value
         If Save Then
             If oValue IsNot Nothing Then

@@ -47,7 +47,7 @@ Public Class _frmProgress
     Private Sub ButtonMouseEnter(ByVal sender As Object, ByVal e As EventArgs)
         Dim btn As Control = CType(sender, Control)
         btn.ForeColor = Color.Black
-        btn.BackColor = g_HOVER
+        btn.BackColor = AppInfo.ButtonHoverBackColor
         btn = Nothing
     End Sub
 

@@ -58,7 +58,7 @@ Partial Class frmAbout
         Me.ClsGradientPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ClsGradientPanel1.ForeColor = System.Drawing.Color.DarkGray
         Me.ClsGradientPanel1.GradientAngle = 270.0!
-        Me.ClsGradientPanel1.IsLoading = False
+        Me.ClsGradientPanel1.ShowBorder = False
         Me.ClsGradientPanel1.Location = New System.Drawing.Point(0, 0)
         Me.ClsGradientPanel1.Name = "ClsGradientPanel1"
         Me.ClsGradientPanel1.Size = New System.Drawing.Size(417, 208)

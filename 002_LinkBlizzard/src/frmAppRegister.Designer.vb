@@ -40,10 +40,10 @@ Partial Class frmAppRegister
         '
         'grdPanel
         '
-        Me.grdPanel.Background = String.Empty
+        Me.grdPanel.Caption = String.Empty
         Me.grdPanel.BackColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.grdPanel.BackgroundFont = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grdPanel.BorderSize = 0
+        Me.grdPanel.CaptionFont = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grdPanel.CaptionOffset = 0
         Me.grdPanel.Controls.Add(Me.picWhatsThisNickName)
         Me.grdPanel.Controls.Add(Me.txtRegNickName)
         Me.grdPanel.Controls.Add(Me.btnRegister)
@@ -54,8 +54,8 @@ Partial Class frmAppRegister
         Me.grdPanel.Controls.Add(Me.lblTitle)
         Me.grdPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdPanel.ForeColor = System.Drawing.Color.LightSteelBlue
-        Me.grdPanel.GradientUsed = 270.0!
-        Me.grdPanel.ImageGradient = False
+        Me.grdPanel.GradientAngle = 270.0!
+        Me.grdPanel.ShowBorder = False
         Me.grdPanel.Location = New System.Drawing.Point(0, 0)
         Me.grdPanel.Name = "grdPanel"
         Me.grdPanel.Size = New System.Drawing.Size(584, 282)

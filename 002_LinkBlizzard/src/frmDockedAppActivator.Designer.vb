@@ -119,14 +119,14 @@ Partial Class frmDockedAppActivator
         '
         'grdPnlAppActivator
         '
-        Me.grdPnlAppActivator.ColorDateFormat = ""
-        Me.grdPnlAppActivator.ColumnHeaderBackColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.grdPnlAppActivator.ColumnHeaderFont = New System.Drawing.Font("Impact", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grdPnlAppActivator.ColumnHeaderHeight = 0
+        Me.grdPnlAppActivator.Caption = ""
+        Me.grdPnlAppActivator.CaptionColor = System.Drawing.SystemColors.ControlDarkDark
+        Me.grdPnlAppActivator.CaptionFont = New System.Drawing.Font("Impact", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grdPnlAppActivator.CaptionOffset = 0
         Me.grdPnlAppActivator.ContextMenuStrip = Me.ContextMenuStrip1
         Me.grdPnlAppActivator.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.grdPnlAppActivator.FontSize = 0!
-        Me.grdPnlAppActivator.ShowGridLines = False
+        Me.grdPnlAppActivator.GradientAngle = 0!
+        Me.grdPnlAppActivator.ShowBorder = False
         Me.grdPnlAppActivator.Location = New System.Drawing.Point(0, 0)
         Me.grdPnlAppActivator.Name = "grdPnlAppActivator"
         Me.grdPnlAppActivator.Size = New System.Drawing.Size(384, 28)

@@ -43,8 +43,8 @@ Public Class frmDockedAppActivator
         If AppInfo.ProfileStore.DockedForm.Visible Then
             AppInfo.ProfileStore.DockedForm.Hide()
         End If
-        If AppInfo.frmQuickAdd.Visible Then
-            AppInfo.frmQuickAdd.Hide()
+        If AppInfo.SearchLinksForm.Visible Then
+            AppInfo.SearchLinksForm.Hide()
         End If
     End Sub
 
@@ -65,7 +65,7 @@ Public Class frmDockedAppActivator
             Exit Sub
         End If
 
-        If AppContext.CurrentlyPlaying Then
+        If AppContext.AutoShowWhenTaskbarClicked Then
             Me.ShowApp()
         End If
 
@@ -75,11 +75,11 @@ Public Class frmDockedAppActivator
     End Sub
 
     Private Sub tsmiSearchLinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiSearchLinks.Click
-        If Not AppInfo.frmQuickAdd.Visible Then
-            AppInfo.frmQuickAdd.Show()
+        If Not AppInfo.SearchLinksForm.Visible Then
+            AppInfo.SearchLinksForm.Show()
         End If
         ' The window is positioned even when it was already visible.
-        WindowHelper.PositionWindow(AppInfo.frmQuickAdd.Handle)
+        WindowHelper.PositionWindow(AppInfo.SearchLinksForm.Handle)
     End Sub
 
     Private Sub tsmiAppShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAppShow.Click

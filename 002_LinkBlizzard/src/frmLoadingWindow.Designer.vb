@@ -29,15 +29,15 @@
 		'grdPnlLoading
 		'
 		Me.grdPnlLoading.BackColor = System.Drawing.Color.Transparent
-		Me.grdPnlLoading.BorderText = ""
-		Me.grdPnlLoading.BorderColor = System.Drawing.Color.RoyalBlue
-		Me.grdPnlLoading.BorderFont = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.grdPnlLoading.BorderPadding = -7
+		Me.grdPnlLoading.Caption = ""
+		Me.grdPnlLoading.CaptionColor = System.Drawing.Color.RoyalBlue
+		Me.grdPnlLoading.CaptionFont = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.grdPnlLoading.CaptionOffset = -7
 		Me.grdPnlLoading.Controls.Add(Me.lblCurrentStatus)
 		Me.grdPnlLoading.Dock = System.Windows.Forms.DockStyle.Fill
 		Me.grdPnlLoading.ForeColor = System.Drawing.SystemColors.ControlDark
 		Me.grdPnlLoading.GradientAngle = 270.0!
-		Me.grdPnlLoading.HasImage = False
+		Me.grdPnlLoading.ShowBorder = False
 		Me.grdPnlLoading.Location = New System.Drawing.Point(0, 0)
 		Me.grdPnlLoading.Name = "grdPnlLoading"
 		Me.grdPnlLoading.Size = New System.Drawing.Size(268, 62)

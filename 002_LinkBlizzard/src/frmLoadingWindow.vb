@@ -44,7 +44,7 @@ Public Class frmLoadingWindow
     Private Sub frmLoadingWindow_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' WaitMessage is read only here, so set it before showing the form. Later changes do not
         ' reach the header.
-        grdPnlLoading.BorderText = WaitMessage
+        grdPnlLoading.Caption = WaitMessage
     End Sub
 
 End Class

@@ -330,8 +330,8 @@ Public Class frmOptions
 
             ' The hidden window is hidden at once, not when Save is clicked, and Cancel does not
             ' show it again.
-            If AppInfo.frmHiddenWindow.Visible Then
-                AppInfo.frmHiddenWindow.Hide()
+            If AppInfo.ProfileStore.DockedForm.Visible Then
+                AppInfo.ProfileStore.DockedForm.Hide()
             End If
         End If
     End Sub

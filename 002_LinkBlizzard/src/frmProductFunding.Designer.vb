@@ -32,16 +32,16 @@ Partial Class frmProductFunding
         '
         'grdPanel
         '
-        Me.grdPanel.LoadingText = ""
-        Me.grdPanel.BorderColor = System.Drawing.SystemColors.ControlDarkDark
-        Me.grdPanel.LoadingFont = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grdPanel.BorderWidth = 0
+        Me.grdPanel.Caption = ""
+        Me.grdPanel.CaptionColor = System.Drawing.SystemColors.ControlDarkDark
+        Me.grdPanel.CaptionFont = New System.Drawing.Font("Tahoma", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grdPanel.CaptionOffset = 0
         Me.grdPanel.Controls.Add(Me.btnClose)
         Me.grdPanel.Controls.Add(Me.Label1)
         Me.grdPanel.Controls.Add(Me.lblTitle)
         Me.grdPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdPanel.ForeColor = System.Drawing.Color.LightSteelBlue
-        Me.grdPanel.Radius = 270.0!
+        Me.grdPanel.GradientAngle = 270.0!
         Me.grdPanel.ShowBorder = False
         Me.grdPanel.Location = New System.Drawing.Point(0, 0)
         Me.grdPanel.Name = "grdPanel"

@@ -399,8 +399,8 @@ Public Class frmSearchLinks
 
     Private Sub OpenInCategory(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiOpenInCategory.Click
         If lvSearchLinks.FocusedItem Is Nothing Then Exit Sub
-        Globals.CategoryTree.strLastNodeSelected = lvSearchLinks.FocusedItem.SubItems(colCategory.Index).Text
-        Globals.CategoryTree.OpenInLibrary(Globals.CategoryTree.strLastNodeSelected)
-        Globals.CategoryTree.lvCategoryLinks.LinkID = CLng(lvSearchLinks.FocusedItem.Tag)
+        Globals.ProfileStore.strLastNodeSelected = lvSearchLinks.FocusedItem.SubItems(colCategory.Index).Text
+        Globals.ProfileStore.OpenInLibrary(Globals.ProfileStore.strLastNodeSelected)
+        Globals.ProfileStore.lvCategoryLinks.LinkID = CLng(lvSearchLinks.FocusedItem.Tag)
     End Sub
 End Class

@@ -21,5 +21,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>The parts of the server connection string; the program reads items 1, 4, 5, 7 and 8.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("<?xml version=""1.0"" encoding=""utf-16""?><ArrayOfString xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema""><string /><string>Server=localhost;</string><string /><string /><string>User Id=linkblizzard;</string><string>Password=;</string><string /><string>Port=3306;</string><string>Database=linkblizzard;</string></ArrayOfString>")>  _
+        Public ReadOnly Property ConnectionSettings() As Global.System.Collections.Specialized.StringCollection
+            Get
+                Return CType(Me("ConnectionSettings"),Global.System.Collections.Specialized.StringCollection)
+            End Get
+        End Property
     End Class
 End Namespace

@@ -1,0 +1,22 @@
+''' <summary>
+''' The saved options: button AutoSize, width and height, AutoScroll, dock mode, auto-show on
+''' taskbar focus and the default category.
+''' </summary>
+Module DefaultSettings
+    Friend FirstSetting As SettingValue = NewSetting("AutoSize", "Boolean")
+    Friend SecondSetting As SettingValue = NewSetting("ButtonWidth", "Integer")
+    Friend ThirdSetting As SettingValue = NewSetting("ButtonHeight", "Integer")
+    Friend FourthSetting As SettingValue = NewSetting("AutoScroll", "Boolean")
+    Friend FifthSetting As SettingValue = NewSetting("DockHideMode", "Integer")
+    Friend SeventhSetting As SettingValue = NewSetting("AutoShowWhenTaskbarClicked", "Boolean")
+    Friend EighthSetting As SettingValue = NewSetting("DefaultCategory", "String")
+
+    Private Function NewSetting(ByVal ColumnName As String, ByVal ValueType As String) As SettingValue
+        Dim oSetting As New SettingValue
+        oSetting.SetDatabasePath(AppState.UserAppPath)
+        oSetting.SetTableName("Options")
+        oSetting.SetColumnName(ColumnName)
+        oSetting.SetValueType(ValueType)
+        Return oSetting
+    End Function
+End Module
