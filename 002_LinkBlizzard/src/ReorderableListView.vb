@@ -78,11 +78,12 @@ Public NotInheritable Class ReorderableListView
             For i As Integer = dragged_items.Count - 1 To 0 Step -1
                 Dim insert_item As ListViewItem = _
                     DirectCast(dragged_items(i), ListViewItem)
+                insert_item.Selected = False
                 Me.Items.Insert(to_index, insert_item)
             Next
 
             ' Remove the original items.
-            For Each item As ListViewItem In Me.SelectedItems
+            For Each item As ListViewItem In Me.SelectedItems.Cast(Of ListViewItem).ToArray()
                 Me.Items.Remove(item)
             Next
             _itemsWereReordered = True

@@ -185,7 +185,7 @@ Partial Class frmCategoryOrder
         Me.MaximumSize = New System.Drawing.Size(360, 1000)
         Me.Name = "frmCategoryOrder"
         Me.ShowIcon = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Category View"
         Me.ctxsCategoryOptions.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -159,7 +159,7 @@ Public Class frmCategoryOrder
         Dim i As Integer = 0
 
         ' load sortable array
-        For Each lvi In ListViewEx1.Items
+        For Each lvi In ListViewEx1.Items.Cast(Of ListViewItem).ToArray()
             Try
                 ' Lower-cased so the sort ignores case.
                 arr(i, 0) = LCase(lvi.SubItems(colCategoryName.Index).Text)
@@ -188,7 +188,7 @@ Public Class frmCategoryOrder
         For b As Integer = 0 To iHigh - 1
             ' Every item is inserted at the same index, which reverses the descending array into
             ' ascending order. For example, c, b, a inserted at 0 in turn gives a, b, c.
-            ListViewEx1.Items.Insert(iLow, arr(b, 1))
+            ListViewEx1.Items.Insert(iLow, CType(arr(b, 1), ListViewItem))
         Next b
         ListViewEx1.SetReordered(True)
     End Sub

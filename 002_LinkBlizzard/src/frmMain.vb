@@ -145,23 +145,23 @@ Public Class frmMain
     ''' </summary>
     Public Sub ApplyDockHideMode()
         Dim oArea As Rectangle = Screen.PrimaryScreen.WorkingArea
-        Dim oLength As Integer = 384
-        Dim oThickness As Integer = 28
-        If AppState.DockHideMode <> AppState.DockPosition.DockNone Then DockedForm.Show()
+        Dim oBar As Rectangle
         Select Case AppState.DockHideMode
             Case AppState.DockPosition.DockNone
                 DockedForm.Hide()
                 ActivatorClick()
                 Exit Sub
-            Case AppState.DockPosition.DockLeft, AppState.DockPosition.DockRight
-                DockedForm.ClientSize = New Size(oThickness, oLength)
-                DockedForm.Top = oArea.Top + (oArea.Height - DockedForm.Height) \ 2
-                DockedForm.Left = If(AppState.DockHideMode = AppState.DockPosition.DockLeft, oArea.Left, oArea.Right - DockedForm.Width)
-            Case AppState.DockPosition.DockTop, AppState.DockPosition.DockBottom
-                DockedForm.ClientSize = New Size(oLength, oThickness)
-                DockedForm.Left = oArea.Left + (oArea.Width - DockedForm.Width) \ 2
-                DockedForm.Top = If(AppState.DockHideMode = AppState.DockPosition.DockTop, oArea.Top, oArea.Bottom - DockedForm.Height)
+            Case AppState.DockPosition.DockLeft
+                oBar = New Rectangle(oArea.Left, oArea.Top + (oArea.Height - 384) \ 2, 34, 384)
+            Case AppState.DockPosition.DockRight
+                oBar = New Rectangle(oArea.Right - 34, oArea.Top + (oArea.Height - 384) \ 2, 34, 384)
+            Case AppState.DockPosition.DockTop
+                oBar = New Rectangle(oArea.Left + (oArea.Width - 384) \ 2, oArea.Top, 384, 34)
+            Case AppState.DockPosition.DockBottom
+                oBar = New Rectangle(oArea.Left + (oArea.Width - 384) \ 2, oArea.Bottom - 34, 384, 34)
         End Select
+        DockedForm.Show()
+        DockedForm.Bounds = oBar
         Hide()
     End Sub
 

@@ -335,7 +335,7 @@ Partial Class frmOptions
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "frmOptions"
         Me.ShowIcon = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Options"
         Me.SizeModeGroup.ResumeLayout(False)
         Me.SizeModeGroup.PerformLayout()

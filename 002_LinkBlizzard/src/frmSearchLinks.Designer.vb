@@ -236,7 +236,7 @@ Partial Class frmSearchLinks
         Me.Controls.Add(Me.pnlSearch)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "frmSearchLinks"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Search Links | Link BLIZZARD"
         Me.pnlSearch.ResumeLayout(False)
         Me.pnlSearch.PerformLayout()

@@ -85,20 +85,20 @@ Public Class MainWindowTests
         Run(Sub() Bar.tsmiSearchLinks.PerformClick())
 
         Assert.True(Run(Function() AppState.SearchLinksForm.Visible))
-        Assert.Equal(Run(Function() Bar.Left), Run(Function() AppState.SearchLinksForm.Right))
+        Assert.True(Eventually(Function() AppState.SearchLinksForm.Right = Bar.Left))
     End Sub
 
     <Fact>
     Public Sub EachDockModePutsTheBarOnItsEdgeAndNormalWindowShowsTheMain()
         Dim oArea = Screen.PrimaryScreen.WorkingArea
         Dim oEdges As New Dictionary(Of AppState.DockPosition, Func(Of Rectangle, Boolean)) From {
-            {AppState.DockPosition.DockLeft, Function(b) b.Left = oArea.Left AndAlso b.Height > b.Width},
-            {AppState.DockPosition.DockRight, Function(b) b.Right = oArea.Right AndAlso b.Height > b.Width},
-            {AppState.DockPosition.DockTop, Function(b) b.Top = oArea.Top AndAlso b.Width > b.Height},
-            {AppState.DockPosition.DockBottom, Function(b) b.Bottom = oArea.Bottom AndAlso b.Width > b.Height}}
+            {AppState.DockPosition.DockLeft, Function(b) b.Left = oArea.Left AndAlso b.Height = 384},
+            {AppState.DockPosition.DockRight, Function(b) b.Left = oArea.Right - 34 AndAlso b.Height = 384},
+            {AppState.DockPosition.DockTop, Function(b) b.Top = oArea.Top AndAlso b.Width = 384},
+            {AppState.DockPosition.DockBottom, Function(b) b.Bottom = oArea.Bottom AndAlso b.Width = 384}}
         For Each oEdge In oEdges
             Dock(oEdge.Key)
-            Assert.True(oEdge.Value(Run(Function() Bar.Bounds)), oEdge.Key.ToString())
+            Assert.True(Eventually(Function() oEdge.Value(Bar.Bounds)), oEdge.Key.ToString())
             Assert.True(Run(Function() Bar.Visible AndAlso Not Main.Visible), oEdge.Key.ToString())
         Next
 
@@ -121,14 +121,14 @@ Public Class MainWindowTests
     Public Sub ShowHideHideInTaskbarAndQuitDoWhatTheySay()
         Dock(AppState.DockPosition.DockRight)
         Run(Sub() Bar.tsmiAppShow.PerformClick())
-        Assert.True(Run(Function() Main.Visible AndAlso Main.WindowState = FormWindowState.Normal))
+        Assert.True(Run(Function() Main.Visible AndAlso Main.WindowState = FormWindowState.Normal), "Show")
 
         Run(Sub()
                 AppState.SearchLinksForm.Show()
                 Bar.tsmiAppHide.PerformClick()
             End Sub)
-        Assert.False(Run(Function() Bar.Visible OrElse AppState.SearchLinksForm.Visible))
-        Assert.True(Run(Function() Main.ShowInTaskbar AndAlso Main.WindowState = FormWindowState.Minimized))
+        Assert.False(Run(Function() Bar.Visible OrElse AppState.SearchLinksForm.Visible), "Hide")
+        Assert.True(Eventually(Function() Main.ShowInTaskbar AndAlso Main.WindowState = FormWindowState.Minimized), "Hide: taskbar")
 
         Run(Sub()
                 Bar.Show()

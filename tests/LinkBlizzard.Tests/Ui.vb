@@ -73,6 +73,15 @@ Friend Module Ui
                End Sub
     End Function
 
+    ''' <summary>Waits, letting window messages run, until the window manager has done what the condition checks.</summary>
+    Function Eventually(ByVal oCondition As Func(Of Boolean)) As Boolean
+        For intTry = 1 To 40
+            If Run(oCondition) Then Return True
+            Pump(50)
+        Next
+        Return False
+    End Function
+
     ''' <summary>Lets queued window messages run on the UI thread.</summary>
     Sub Pump(Optional ByVal intMilliseconds As Integer = 300)
         Dim oUntil = Now.AddMilliseconds(intMilliseconds)
@@ -95,6 +104,10 @@ Friend Module Ui
                 Dim strData = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard")
                 If Not booKeepData AndAlso Directory.Exists(strData) Then Directory.Delete(strData, True)
                 If Not booKeepData Then Registry.CurrentUser.DeleteSubKeyTree(AppState.UserAppPath, False)
+                ' The saved options keep the value they last read; a new process starts without it.
+                For Each oField In GetType(DefaultSettings).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static)
+                    CType(oField.GetValue(Nothing), RegistrySetting).Save(Nothing, False)
+                Next
                 Startup.Start()
                 AppState.ProfileStore.Show()
             End Sub)
