@@ -67,7 +67,7 @@ Friend Class LinkDatabase
                     End Using
                 End Function)
             Return True
-        Catch ex As SQLiteException
+        Catch ex As Exception
             Return False
         End Try
     End Function

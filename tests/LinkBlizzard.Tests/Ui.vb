@@ -101,6 +101,7 @@ Friend Module Ui
                     oForm.Dispose()
                 Next
                 If AppState.Database IsNot Nothing Then AppState.Database.kc.Dispose()
+                Data.SQLite.SQLiteConnection.ClearAllPools()
                 Dim strData = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard")
                 If Not booKeepData AndAlso Directory.Exists(strData) Then Directory.Delete(strData, True)
                 If Not booKeepData Then Registry.CurrentUser.DeleteSubKeyTree(AppState.UserAppPath, False)
