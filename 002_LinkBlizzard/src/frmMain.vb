@@ -182,35 +182,32 @@ Public Class frmMain
         AppState.SearchLinksForm.Activate()
     End Sub
 
-    Private Sub tsmiCategoryOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiCategoryOrder.Click
-        Using oForm As New frmCategoryOrder
+    Private Sub ShowModal(ByVal oForm As Form)
+        Using oForm
             oForm.ShowDialog(Me)
         End Using
+    End Sub
+
+    Private Sub tsmiCategoryOrder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiCategoryOrder.Click
+        ShowModal(New frmCategoryOrder)
     End Sub
 
     Private Sub tsmiOptions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiOptions.Click
-        Using oForm As New frmOptions
-            AddHandler oForm.ApplyButtonPreferences, AddressOf ApplyButtonPreferences
-            oForm.ShowDialog(Me)
-        End Using
+        Dim oOptions As New frmOptions
+        AddHandler oOptions.ApplyButtonPreferences, AddressOf ApplyButtonPreferences
+        ShowModal(oOptions)
     End Sub
 
     Private Sub tsmiRegister_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiRegister.Click
-        Using oForm As New frmAppRegister
-            oForm.ShowDialog(Me)
-        End Using
+        ShowModal(New frmAppRegister)
     End Sub
 
     Private Sub tsmiProductFunding_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiProductFunding.Click
-        Using oForm As New frmProductFunding
-            oForm.ShowDialog(Me)
-        End Using
+        ShowModal(New frmProductFunding)
     End Sub
 
     Private Sub tsmiAbout_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiAbout.Click
-        Using oForm As New frmAbout
-            oForm.ShowDialog(Me)
-        End Using
+        ShowModal(New frmAbout)
     End Sub
 
     Private Sub tsmiExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiExit.Click
