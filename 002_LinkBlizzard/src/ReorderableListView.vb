@@ -71,20 +71,20 @@ Public NotInheritable Class ReorderableListView
             Dim dragged_items As New _
                 ArrayList(Me.SelectedItems.Count)
             For Each item As ListViewItem In Me.SelectedItems
-                dragged_items.Add(item.Clone)
+                dragged_items.Add(item)
+            Next
+
+            ' Remove the original items; those above the drop move it up.
+            For Each item As ListViewItem In dragged_items
+                If item.Index < to_index Then to_index -= 1
+                Me.Items.Remove(item)
             Next
 
             ' Insert the moved items.
             For i As Integer = dragged_items.Count - 1 To 0 Step -1
                 Dim insert_item As ListViewItem = _
                     DirectCast(dragged_items(i), ListViewItem)
-                insert_item.Selected = False
                 Me.Items.Insert(to_index, insert_item)
-            Next
-
-            ' Remove the original items.
-            For Each item As ListViewItem In Me.SelectedItems.Cast(Of ListViewItem).ToArray()
-                Me.Items.Remove(item)
             Next
             _itemsWereReordered = True
             RaiseEvent ItemsReordered(Me.Name)

@@ -14,10 +14,10 @@ Public Class frmDockedAppActivator
     End Sub
 
     ''' <summary>
-    ''' The menu texts are rebuilt on every activation, so they follow the current category and last
-    ''' search. An empty last search falls back to the category.
+    ''' The menu texts are rebuilt on every activation and each time the menu opens, so they follow
+    ''' the current category and last search. An empty last search falls back to the category.
     ''' </summary>
-    Private Sub frmDockedAppActivator_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmDockedAppActivator_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, ContextMenuStrip1.Opening
         Me.tsmiQuickAdd.Text = strTextCategory + AppContext.mstrCategory
         If AppInfo.ProfileStore.LastSearch = String.Empty Then
             Me.tsmiShowCategory.Text = strTextSearch + AppContext.mstrCategory

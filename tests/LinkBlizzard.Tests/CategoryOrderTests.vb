@@ -54,6 +54,8 @@ Public Class CategoryOrderTests
             End Sub)
 
         Assert.Equal({"Shopping", "Tools", "News", "Reference", "Entertainment"}, Listed())
+        ' Each row's name is drawn on its own row, the dropped ones too.
+        Assert.All(Run(Function() Order.ListViewEx1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Bounds.Y - i.Bounds.Y).ToArray()), Sub(intOffset) Assert.Equal(0, intOffset))
         Assert.True(Run(Function() Order.ListViewEx1.GetReordered()))
     End Sub
 

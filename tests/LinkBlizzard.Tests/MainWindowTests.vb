@@ -63,7 +63,7 @@ Public Class MainWindowTests
         QuickAdd("News", "https://a.example/Shopping-list")
         QuickAdd("News", "https://b.example/")
         AppState.mstrCategory = "Shopping"
-        Raise(Bar, "frmDockedAppActivator_Activated")
+        Run(Sub() Bar.ContextMenuStrip1.Show(Point.Empty))
         Assert.Equal("Quick Add to Shopping", Bar.tsmiQuickAdd.Text)
         Assert.Equal("Show Shopping", Bar.tsmiShowCategory.Text)
         Assert.Equal("Quit Link Blizzard", Bar.tsmiAppExitApp.Text)
@@ -73,8 +73,11 @@ Public Class MainWindowTests
         Dim oSearch = AppState.SearchLinksForm
         Assert.True(Run(Function() oSearch.Visible))
         Assert.Equal({"https://a.example/Shopping-list"}, Run(Function() oSearch.lvSearchLinks.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()))
-        Run(Sub() oSearch.txtSearch.Text = "b.example")
-        Raise(Bar, "frmDockedAppActivator_Activated")
+        Run(Sub()
+                Bar.ContextMenuStrip1.Close()
+                oSearch.txtSearch.Text = "b.example"
+                Bar.ContextMenuStrip1.Show(Point.Empty)
+            End Sub)
         Assert.Equal("Show b.example", Bar.tsmiShowCategory.Text)
     End Sub
 
