@@ -80,8 +80,8 @@ Public Class frmUpdate
 
             i = 0
             ' Polls on the UI thread without DoEvents, so the window does not repaint until
-            ' msiexec exits.
-            While objProcess.HasExited = False
+            ' msiexec exits. When msiexec could not be started there is nothing to wait for.
+            While objProcess IsNot Nothing AndAlso objProcess.HasExited = False
                 Thread.Sleep(1000)
             End While
 
@@ -109,6 +109,7 @@ Public Class frmUpdate
 			Catch ex
 
 				MsgBox("Can't install update")
+				End
 
 			End Try
 
@@ -134,12 +135,13 @@ Public Class frmUpdate
             lblUpdateStatus.Text = "Starting " + GlbAppName + " ..."
             Application.DoEvents()
             ' Only major version 5 and lower restart the product directly. Version 6 and above ask
-            ' the user to start it.
+            ' the user to start it. With shell execution the relative name is looked up in the
+            ' restart folder.
             If OSVersion.Version.Major <= 5 Then
                 objProcessStartInfo.FileName = GlbAppExe
                 objProcessStartInfo.Arguments = ""
                 objProcessStartInfo.WorkingDirectory = GlbCommandLineArgs(1)
-                objProcessStartInfo.UseShellExecute = False
+                objProcessStartInfo.UseShellExecute = True
                 Try
                     objProcess = Process.Start(objProcessStartInfo)
                 Catch ex

@@ -5,22 +5,25 @@ Public Class UpdaterTests
     Private Shared ReadOnly StubsFolder As String =
         Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
 
-    Private Shared Function StartUpdater(installFolder As String, parameters As String) As Process
+    Private Shared Function StartUpdater(installFolder As String, parameters As String, Optional withInstaller As Boolean = True) As Process
         Dim info As New ProcessStartInfo("mono", """" & GetType(Global.Update.frmUpdate).Assembly.Location & """ """ & parameters & """")
         info.UseShellExecute = False
         info.WorkingDirectory = installFolder
-        info.EnvironmentVariables("PATH") = StubsFolder & ":" & Environment.GetEnvironmentVariable("PATH")
+        info.EnvironmentVariables("PATH") = If(withInstaller, StubsFolder & ":", "") & Environment.GetEnvironmentVariable("PATH")
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         info.EnvironmentVariables("STUB_LOG") = Path.Combine(installFolder, "calls.log")
         Return Process.Start(info)
     End Function
 
-    ''' <summary>Waits for the updater's message box (titled "Update"), then presses Enter on it.</summary>
-    Private Shared Sub AnswerMessageBox(updater As Process)
-        Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ^Update$") With {.UseShellExecute = False})
-        Assert.True(search.WaitForExit(60000), "no message box appeared")
-        Threading.Thread.Sleep(1000)
-        Process.Start("xdotool", "key Return").WaitForExit()
+    ''' <summary>Waits for each of the updater's message boxes (titled "Update") in turn, and presses Enter on it.</summary>
+    Private Shared Sub AnswerMessageBox(updater As Process, Optional boxes As Integer = 1)
+        For box = 1 To boxes
+            Dim search = Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ^Update$") With {.UseShellExecute = False})
+            Assert.True(search.WaitForExit(60000), "no message box appeared")
+            Threading.Thread.Sleep(1000)
+            Process.Start("xdotool", "key Return").WaitForExit()
+            Threading.Thread.Sleep(1000)
+        Next
         Assert.True(updater.WaitForExit(20000), "the updater did not end")
     End Sub
 
@@ -41,6 +44,18 @@ Public Class UpdaterTests
         Assert.Equal({"MsiExec.exe /x{D580AF67-7FEC-4618-B4D2-343120FAE96D} /quiet",
                       "LinkBlizzardSetup.msi /Q INSTALLDIR=" & folder},
                      File.ReadAllLines(Path.Combine(folder, "calls.log")))
+        Assert.False(File.Exists(Path.Combine(folder, "LinkBlizzardSetup.msi")))
+    End Sub
+
+    <Fact>
+    Public Sub AnUninstallerThatCannotStartIsReportedAndTheInstallGoesOn()
+        Dim folder = NewInstallFolder()
+        File.Copy(Path.Combine(StubsFolder, "LinkBlizzardSetup.msi"), Path.Combine(folder, "LinkBlizzardSetup.msi"))
+        Process.Start("chmod", "+x " & Path.Combine(folder, "LinkBlizzardSetup.msi")).WaitForExit()
+
+        AnswerMessageBox(StartUpdater(folder, folder & "|" & folder & "|1.0|2.0", withInstaller:=False), boxes:=2)
+
+        Assert.Equal({"LinkBlizzardSetup.msi /Q INSTALLDIR=" & folder}, File.ReadAllLines(Path.Combine(folder, "calls.log")))
         Assert.False(File.Exists(Path.Combine(folder, "LinkBlizzardSetup.msi")))
     End Sub
 
