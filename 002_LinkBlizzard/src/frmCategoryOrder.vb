@@ -23,7 +23,7 @@ Public Class frmCategoryOrder
         End If
 
         oDS = New DataSet
-        If AppState.Database.kk(oDS, "LINK_ORDER", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then
+        If AppState.Database.kk(oDS, "LINK_ORDER", "SELECT LINK_ORDER.CATEGORY_ID, CATEGORY_NAME FROM LINK_ORDER JOIN CATEGORY ON CATEGORY.CATEGORY_ID = LINK_ORDER.CATEGORY_ID ORDER BY LINK_ORDER.CATEGORY_ORDER") Then
             For Each oRD As DataRow In oDS.Tables(0).Rows
                 Dim oListViewItem As New ListViewItem
                 oListViewItem.Text = oRD.Item("CATEGORY_ID")
@@ -98,6 +98,7 @@ Public Class frmCategoryOrder
                     oSQLiteCommand.Dispose()
                 Catch ex As Exception
                     oSQLiteCommand = Nothing
+                    AppState.Database.kc.Close()
                     Throw ex
                 End Try
 
@@ -122,9 +123,10 @@ Public Class frmCategoryOrder
                     oSQLiteCommand.Dispose()
 
                     'update link order now because the array position is the correct ordering
-                    AppState.Database.kj("UPDATE LINK_ORDER SET LINK_ORDER = " & olvi.SubItems.Item(colCategoryID2.Index).Text & " WHERE CATEGORY_ID = -1")
+                    AppState.Database.kj("UPDATE LINK_ORDER SET LINK_ORDER = " & i & " WHERE CATEGORY_ID = " & olvi.SubItems.Item(colCategoryID2.Index).Text)
                 Catch ex As Exception
                     oSQLiteCommand = Nothing
+                    AppState.Database.kc.Close()
                     Throw ex
                 End Try
             Next

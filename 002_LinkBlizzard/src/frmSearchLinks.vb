@@ -141,9 +141,9 @@ Public Class frmSearchLinks
         _browserSetting.Save(strSearchBrowserName, True)
         Globals.SearchLinksForm.Hide()
 
-        ' Cancelling keeps the form alive for reuse; the settings above are written on every
-        ' close.
-        e.Cancel = True
+        ' Cancelling a user's close keeps the form alive for reuse; the settings above are written
+        ' on every close, and a shutdown or application exit still closes it.
+        e.Cancel = (e.CloseReason = CloseReason.UserClosing)
     End Sub
 
     Private Sub LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkLblAdvertiser.LinkClicked
@@ -211,7 +211,7 @@ Public Class frmSearchLinks
                 Try
                     ' A table without a primary key, a missing row or a null value all throw here
                     ' and show as "Uncategorized".
-                    strSearchCat = ds_CategoryLOVs.Tables(0).Rows.Find(objRow.Item("LOV_ID")).Item("STARRED")
+                    strSearchCat = ds_CategoryLOVs.Tables(0).Rows.Find(objRow.Item("LOV_ID")).Item("TAG_TITLE")
                     lvItem.SubItems.Add(String.Empty & strSearchCat)
 
                 Catch exp As Exception
@@ -256,14 +256,15 @@ Public Class frmSearchLinks
             ' used.
             If cboBrowsers.Text = "Default Browser" Then
                 Process.Start(strSelectedLinkURL)
-                ' The visit is recorded only after the browser starts; any failure in either
-                ' branch is ignored and records nothing.
+                ' The visit is recorded only after the browser starts; a failure in either
+                ' branch records nothing and tells the user.
                 SetLinkDateLastVisited(lvSearchLinks.FocusedItem.Tag)
             Else
                 Process.Start(strSearchBrowser, strSelectedLinkURL)
                 SetLinkDateLastVisited(lvSearchLinks.FocusedItem.Tag)
             End If
         Catch exp As Exception
+            MsgBox("This link could not be opened.")
         End Try
 
     End Sub

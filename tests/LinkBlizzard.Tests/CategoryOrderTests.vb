@@ -19,6 +19,16 @@ Public Class CategoryOrderTests
                    End Function)
     End Function
 
+    ''' <summary>Changes the database, then opens the window afresh on it.</summary>
+    Private Sub ReopenAfter(ByVal strSql As String)
+        Run(Sub()
+                AppState.Database.kj(strSql)
+                Order.Dispose()
+                Order = New frmCategoryOrder
+                Order.Show()
+            End Sub)
+    End Sub
+
     Private Function Listed() As String()
         Return Run(Function() Order.ListViewEx1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray())
     End Function
@@ -61,19 +71,17 @@ Public Class CategoryOrderTests
 
     <Fact>
     Public Sub SortByAlphabetOrdersAscendingIgnoringCase()
-        Run(Sub()
-                AppState.Database.kj("UPDATE CATEGORY SET CATEGORY_NAME = 'apps' WHERE CATEGORY_NAME = 'Tools'")
-                Order.Dispose()
-                Order = New frmCategoryOrder
-                Order.Show()
-                Order.btnSort.PerformClick()
-            End Sub)
+        ReopenAfter("UPDATE CATEGORY SET CATEGORY_NAME = 'apps' WHERE CATEGORY_NAME = 'Tools'")
+        Run(Sub() Order.btnSort.PerformClick())
 
         Assert.Equal({"apps", "Entertainment", "News", "Reference", "Shopping"}, Listed())
     End Sub
 
     <Fact>
-    Public Sub SecondListWritesLinkOrderAndReloadsTheButtons()
+    Public Sub SecondListShowsAndWritesTheLinkOrderAndReloadsTheButtons()
+        ReopenAfter("UPDATE LINK_ORDER SET CATEGORY_ORDER = 6 - CATEGORY_ORDER")
+        Assert.Equal({"Entertainment", "Tools", "Shopping", "Reference", "News"}, Run(Function() Order.ListViewEx2.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()))
+
         Run(Sub()
                 Dim oItem = Order.ListViewEx2.Items(0)
                 oItem.Remove()
@@ -83,8 +91,8 @@ Public Class CategoryOrderTests
                 Order.btnSave.PerformClick()
             End Sub)
 
-        Assert.Equal({"2", "3", "4", "5", "1"}, Saved("SELECT CATEGORY_ID FROM LINK_ORDER WHERE CATEGORY_ID > 0 ORDER BY CATEGORY_ORDER"))
-        Assert.Equal({"1"}, Saved("SELECT LINK_ORDER FROM LINK_ORDER WHERE CATEGORY_ID = -1"))
+        Assert.Equal({"4", "3", "2", "1", "5"}, Saved("SELECT CATEGORY_ID FROM LINK_ORDER ORDER BY CATEGORY_ORDER"))
+        Assert.Equal({"4", "3", "2", "1", "5"}, Saved("SELECT CATEGORY_ID FROM LINK_ORDER ORDER BY LINK_ORDER"))
         Assert.Equal("News", Run(Function() AppState.ProfileStore.si(0).Text))
     End Sub
 

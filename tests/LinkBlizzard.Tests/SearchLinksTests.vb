@@ -84,6 +84,15 @@ Public Class SearchLinksTests
     End Sub
 
     <Fact>
+    Public Sub OnlyAUsersCloseIsCancelledSoAShutdownStillClosesTheForm()
+        For Each oReason In {CloseReason.UserClosing, CloseReason.WindowsShutDown}
+            Dim oArgs As New FormClosingEventArgs(oReason, False)
+            Raise(Search, "frmSearchLinks_FormClosing", oArgs)
+            Assert.Equal(oReason = CloseReason.UserClosing, oArgs.Cancel)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub BrowserChoiceSizePositionAndColumnWidthsComeBackAfterARestart()
         Run(Sub()
                 Search.cboBrowsers.SelectedItem = "Stub Browser B"
