@@ -44,7 +44,7 @@ Module AppState
     Public DefaultBrowsers As New List(Of Browsers.BrowserEntry)
     Public Const strTextCategory As String = "Quick Add to "
     Public Const strTextSearch As String = "Show "
-    Public Const strTextHideTaskbar As String = "Quit "
+    Public Const strTextHideTaskbar As String = "Hide "
     Friend LoadingWindow As frmLoadingWindow
     ''' <summary>The loading window, kept alive after the start for status lines.</summary>
     Function acq() As frmLoadingWindow

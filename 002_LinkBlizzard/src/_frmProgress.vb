@@ -65,9 +65,9 @@ Public Class _frmProgress
             Me.Close()
         ElseIf btnProgressCancel.Text = "Retry" Then
             Dim rslt As MsgBoxResult = MsgBox("Are you sure you wish to abort the current operation?", MsgBoxStyle.YesNo, "Confirm Retry")
-            ' In retry mode, No sets booProgressCancel and Yes sets booProgressRetry; neither
-            ' closes the form, so the caller must poll these flags.
-            If rslt = MsgBoxResult.No Then
+            ' In retry mode, Yes (abort) sets booProgressCancel and No sets booProgressRetry;
+            ' neither closes the form, so the caller must poll these flags.
+            If rslt = MsgBoxResult.Yes Then
                 Me.booProgressCancel = True
                 Return
             Else
@@ -76,8 +76,8 @@ Public Class _frmProgress
             End If
         Else
             Dim rslt As MsgBoxResult = MsgBox("Are you sure you wish to cancel the current operation?", MsgBoxStyle.YesNo, "Confirm Cancel")
-            ' Yes returns without setting a flag; No sets booProgressCancel.
-            If rslt = MsgBoxResult.Yes Then
+            ' No returns without setting a flag; Yes sets booProgressCancel.
+            If rslt = MsgBoxResult.No Then
                 Return
             Else
                 Me.booProgressCancel = True

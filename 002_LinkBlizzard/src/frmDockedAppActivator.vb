@@ -25,7 +25,7 @@ Public Class frmDockedAppActivator
             Me.tsmiShowCategory.Text = strTextSearch + AppInfo.ProfileStore.LastSearch
         End If
 
-        Me.tsmiAppExitApp.Text = strTextHideTaskbar + AppInfo.ProductName
+        Me.tsmiAppHideTaskbar.Text = strTextHideTaskbar + AppInfo.ProductName
     End Sub
 
     Private Sub grdPnlAppActivator_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdPnlAppActivator.MouseHover

@@ -313,6 +313,7 @@ Public Class frmOptions
             DockLeftButton.Enabled = True
             DockHideModeLabel.ForeColor = Color.Black
             DockHideModeLabel.Text = "Dock To Right"
+            objApplyMode = AppContext.DockPosition.DockRight
             AutoShowTaskbarCheck.Enabled = True
         Else
             DockTopButton.Enabled = False

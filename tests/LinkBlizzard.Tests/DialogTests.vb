@@ -95,10 +95,10 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ProgressButtonActsOnItsCaption()
-        Dim oCases = {("Retry", DialogResult.No, "Confirm Retry", True, False),
-                      ("Retry", DialogResult.Yes, "Confirm Retry", False, True),
-                      ("Cancel", DialogResult.No, "Confirm Cancel", True, False),
-                      ("Cancel", DialogResult.Yes, "Confirm Cancel", False, False)}
+        Dim oCases = {("Retry", DialogResult.No, "Confirm Retry", False, True),
+                      ("Retry", DialogResult.Yes, "Confirm Retry", True, False),
+                      ("Cancel", DialogResult.No, "Confirm Cancel", False, False),
+                      ("Cancel", DialogResult.Yes, "Confirm Cancel", True, False)}
         For Each oCase In oCases
             Dim oProgress = Run(Function()
                                     Dim oForm As New _frmProgress

@@ -66,7 +66,8 @@ Public Class MainWindowTests
         Run(Sub() Bar.ContextMenuStrip1.Show(Point.Empty))
         Assert.Equal("Quick Add to Shopping", Bar.tsmiQuickAdd.Text)
         Assert.Equal("Show Shopping", Bar.tsmiShowCategory.Text)
-        Assert.Equal("Quit Link Blizzard", Bar.tsmiAppExitApp.Text)
+        Assert.Equal("Hide Link Blizzard", Bar.tsmiAppHideTaskbar.Text)
+        Assert.Equal("Quit", Bar.tsmiAppExitApp.Text)
 
         Run(Sub() Bar.tsmiShowCategory.PerformClick())
 

@@ -55,6 +55,12 @@ Public Class OptionsTests
         Run(Sub()
                 Dim oOptions = Open()
                 oOptions.DockAndHideRadio.Checked = True
+                oOptions.SaveButton.PerformClick()
+            End Sub)
+        Assert.Equal(CInt(AppState.DockPosition.DockRight), Stored("DockHideMode"))
+
+        Run(Sub()
+                Dim oOptions = Open()
                 oOptions.DockBottomButton.PerformClick()
                 oOptions.AutoShowTaskbarCheck.Checked = True
                 oOptions.DefaultCategoryCombo.SelectedItem = "News"
