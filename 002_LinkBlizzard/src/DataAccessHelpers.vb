@@ -323,11 +323,11 @@ Module DataAccessHelpers
 
                 Dim ds As New MySqlCommandBuilder(_Adapter)
 
-                ' A failed Fill only shows a message, and execution continues to the row check
-                ' below.
+                ' A failed Fill shows a message and reports the failed query.
                 _Adapter.Fill(_DataSet)
             Catch myerror As MySqlException
                 MsgBox(StringTable.ResolveString(519437232) & myerror.Message)
+                Return AppContext.LoginResult.QueryFailed
             End Try
 
             'if nothing found then return false
@@ -399,9 +399,8 @@ Module DataAccessHelpers
             If _DataSet.Tables(0).Rows.Count = 0 Then
                 Return False
             End If
-            ' Exactly one row gives True. With two or more rows the function runs off its end and
-            ' returns the default False.
-            If _DataSet.Tables(0).Rows.Count = 1 Then
+            ' One row or more gives True.
+            If _DataSet.Tables(0).Rows.Count >= 1 Then
                 Return True
             End If
         Catch myerror As MySqlException
@@ -450,6 +449,7 @@ Module DataAccessHelpers
                 _Adapter.Fill(_DataSet)
             Catch myerror As MySqlException
                 MsgBox(StringTable.ResolveString(519437232) & myerror.Message)
+                Return False
             End Try
 
             'if nothing found then return false
@@ -536,19 +536,20 @@ Module DataAccessHelpers
             AfterUserCreate = AppContext.InsertResult.Ok
         Catch myerror As MySqlException
             Select Case myerror.Number
-                ' Both this case and Case Else return at once, skipping the status row. A
-                ' duplicate key falls through and still writes it.
+                ' Every case returns at once, skipping the status row.
                 Case 1045  'cant connect to server
                     Return AppContext.InsertResult.CantConnectToServer
                 Case 1062  'duplicate record
                     ' MySQL error 1062 is a duplicate key. The last 12 or 13 characters of its
-                    ' message identify which key collided. If neither matches, AfterUserCreate
-                    ' stays Ok even though nothing was inserted.
+                    ' message identify which key collided; any other key is an unknown error.
                     If Right(myerror.Message, 12) = StringTable.ResolveString(519423658) Then
                         AfterUserCreate = AppContext.InsertResult.NameKeyExists
                     ElseIf Right(myerror.Message, 13) = StringTable.ResolveString(519423709) Then
                         AfterUserCreate = AppContext.InsertResult.FullNameExists
+                    Else
+                        AfterUserCreate = AppContext.InsertResult.UnknownError
                     End If
+                    Return AfterUserCreate
                 Case Else
                     Return AppContext.InsertResult.UnknownError
             End Select
@@ -560,7 +561,7 @@ Module DataAccessHelpers
             End If
         End Try
 
-        ' CID stays 0 when the insert failed. The session fields then keep whatever they held
+        ' CID stays 0 when the insert gave no id. The session fields then keep whatever they held
         ' before, and the status row below is built from them.
         If CID > 0 Then
             'if user successfully created
@@ -589,8 +590,7 @@ Module DataAccessHelpers
         data(5).FieldName = StringTable.ResolveString(519437003)
         data(5).Value = AppContext.SessionState.StatusDate
         data(5).IsDate = True
-        ' A failure here replaces any earlier result, including NameKeyExists and FullNameExists,
-        ' with StatusInsertFailed.
+        ' A failure here replaces the Ok result with StatusInsertFailed.
         Try
             affrows = CInt(AppContext.Database.UpdateTable(StringTable.ResolveString(519437685), StringTable.ResolveString(519423681), data))
         Catch ex As Exception
@@ -901,19 +901,18 @@ Module DataAccessHelpers
             End If
             Try
                 If Asc(Mid(text, i, 1)) >= 48 And Asc(Mid(text, i, 1)) <= 57 Then
-                    ' Digit runs are skipped here, and the For's own Next then advances i once
-                    ' more. The character right after each run is therefore dropped as well:
-                    ' "ab12cd" gives "abd".
-                    Do While Asc(Mid(text, i, 1)) >= 48 And Asc(Mid(text, i, 1)) <= 57
+                    ' Digit runs are skipped here, up to the end of text, and i is left on the
+                    ' run's last digit for the For's own Next: "ab12cd" gives "abcd".
+                    Do While i <= Len(text) AndAlso Asc(Mid(text, i, 1)) >= 48 AndAlso Asc(Mid(text, i, 1)) <= 57
                         i += 1
                     Loop
+                    i -= 1
                 Else
                     result &= Mid(text, i, 1)
                 End If
             Catch ex As Exception
-                ' A digit run that reaches the end of text makes Asc fail on the empty string Mid
-                ' returns there. The result is then reset to the whole original text, digits
-                ' included.
+                ' Should a character fail to read, the result is reset to the whole original text,
+                ' digits included.
                 result = text
             End Try
         Next
@@ -1043,14 +1042,12 @@ Module DataAccessHelpers
         Dim result As String = String.Empty
         Dim pattern As String = String.Empty
 
-        ' The pattern is chosen by the size of total: under 100, 100 to 999, or 1000 to 9999. A
-        ' total of 10000 or more leaves pattern empty, so String.Format yields "" and the label
-        ' starts with the separator alone.
+        ' The pattern is chosen by the size of total: under 100, 100 to 999, or 1000 and more.
         If total < 100 Then
             pattern = StringTable.ResolveString(519423139)
         ElseIf total > 99 AndAlso total < 1000 Then
             pattern = StringTable.ResolveString(519423184)
-        ElseIf total > 999 AndAlso total < 10000 Then
+        ElseIf total > 999 Then
             pattern = StringTable.ResolveString(519423182)
         End If
 

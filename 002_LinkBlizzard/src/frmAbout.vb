@@ -16,7 +16,7 @@ Public Class frmAbout
         lnkLbllVisitWebsite.Links.Add(linkData)
 
         'Web site link
-        ToolTip1.SetToolTip(lnkLbllVisitWebsite, "Click " & ControlChars.NullChar & ControlChars.NullChar & ControlChars.NullChar & Globals.ProductVersion & "'s web site" & ControlChars.NullChar & ControlChars.NullChar & ControlChars.NullChar & ControlChars.NullChar & Globals.ProductVersion & "Point your browser to the home for the latest" & ControlChars.NullChar & "news, upgrades and product updates.")
+        ToolTip1.SetToolTip(lnkLbllVisitWebsite, "Click " & ControlChars.NewLine & ControlChars.NewLine & ControlChars.NewLine & Globals.ProductVersion & "'s web site" & ControlChars.NewLine & ControlChars.NewLine & ControlChars.NewLine & ControlChars.NewLine & Globals.ProductVersion & "Point your browser to the home for the latest" & ControlChars.NewLine & "news, upgrades and product updates.")
 
         ' The two parts are always joined with ", ", even when one is empty.
         lblRegisteredTo.Text = "Licensed to: " & AppState.g_pAppEnvironment.RegisteredUserName & ", " & AppState.g_pAppEnvironment.RegisteredCompany
@@ -27,7 +27,7 @@ Public Class frmAbout
         If Globals.Company = Globals.SuB_Company Then
             appCompany = Globals.Company
         Else
-            appCompany = Globals.Company & " (" & Globals.SuB_Company
+            appCompany = Globals.Company & " (" & Globals.SuB_Company & ")"
         End If
 
         ' Globals.Version is read by position: characters 1-2 give the month, 4-5 the day and the
@@ -62,6 +62,7 @@ Public Class frmAbout
         frmEULA.booShowCloseButton = True
 
         frmEULA.ShowDialog()
+        frmEULA.Dispose()
 
     End Sub
 

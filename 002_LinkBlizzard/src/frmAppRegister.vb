@@ -137,7 +137,7 @@ Public Class frmAppRegister
     End Sub
 
     Private Function CheckEmail(ByVal EmailAddress As String) As Boolean
-        Dim pattern As String = "^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z0-9]*$"
+        Dim pattern As String = "^[a-zA-Z0-9]([\w\.+-]*[a-zA-Z0-9])?@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z0-9]*$"
         Dim R As New System.Text.RegularExpressions.Regex(pattern)
         If R.IsMatch(EmailAddress) Then
             Return True
