@@ -27,17 +27,20 @@ Public Class UpdaterTests
         Assert.True(updater.WaitForExit(20000), "the updater did not end")
     End Sub
 
-    Private Shared Function NewInstallFolder() As String
+    ''' <summary>A new install folder, holding a copy of the stand-in setup package when withSetup is True.</summary>
+    Private Shared Function NewInstallFolder(Optional withSetup As Boolean = False) As String
         Dim folder = Path.Combine(Path.GetTempPath(), "lb-update-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
+        If withSetup Then
+            File.Copy(Path.Combine(StubsFolder, "LinkBlizzardSetup.msi"), Path.Combine(folder, "LinkBlizzardSetup.msi"))
+            Process.Start("chmod", "+x " & Path.Combine(folder, "LinkBlizzardSetup.msi")).WaitForExit()
+        End If
         Return folder
     End Function
 
     <Fact>
     Public Sub UpdateRunUninstallsInstallsAndDeletesTheSetup()
-        Dim folder = NewInstallFolder()
-        File.Copy(Path.Combine(StubsFolder, "LinkBlizzardSetup.msi"), Path.Combine(folder, "LinkBlizzardSetup.msi"))
-        Process.Start("chmod", "+x " & Path.Combine(folder, "LinkBlizzardSetup.msi")).WaitForExit()
+        Dim folder = NewInstallFolder(withSetup:=True)
 
         AnswerMessageBox(StartUpdater(folder, folder & "|" & folder & "|1.0|2.0"))
 
@@ -49,9 +52,7 @@ Public Class UpdaterTests
 
     <Fact>
     Public Sub AnUninstallerThatCannotStartIsReportedAndTheInstallGoesOn()
-        Dim folder = NewInstallFolder()
-        File.Copy(Path.Combine(StubsFolder, "LinkBlizzardSetup.msi"), Path.Combine(folder, "LinkBlizzardSetup.msi"))
-        Process.Start("chmod", "+x " & Path.Combine(folder, "LinkBlizzardSetup.msi")).WaitForExit()
+        Dim folder = NewInstallFolder(withSetup:=True)
 
         AnswerMessageBox(StartUpdater(folder, folder & "|" & folder & "|1.0|2.0", withInstaller:=False), boxes:=2)
 
