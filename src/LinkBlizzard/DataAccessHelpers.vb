@@ -12,7 +12,7 @@ Module DataAccessHelpers
         Dim _Channels As New DataSet
         Dim ChannelId As Long = 0
         Dim IsChIn As Boolean = False
-        If AppContext.Database.kk(_Channels, StringTable.ResolveString(519411898), StringTable.ResolveString(519406792)) Then
+        If AppContext.Database.FillTable(_Channels, StringTable.ResolveString(519411898), StringTable.ResolveString(519406792)) Then
             For Each _row As DataRow In _Channels.Tables(0).Rows
                 ' The comparison ignores case. The loop does not stop at a match, so the last
                 ' matching row supplies the id.
@@ -30,7 +30,7 @@ Module DataAccessHelpers
                     Dim fields(2) As SqlHelpers.SqlParameter
                     Dim ch As String = StringTable.ResolveString(519437793)
                     ' If this query fails, nothing is inserted and 0 is returned.
-                    If AppContext.Database.kk(_Channels, ch, StringTable.ResolveString(519406792)) Then
+                    If AppContext.Database.FillTable(_Channels, ch, StringTable.ResolveString(519406792)) Then
                         fields(0).FieldName = StringTable.ResolveString(519417164)
                         fields(0).Value = chname
                         fields(1).FieldName = StringTable.ResolveString(519437570)
@@ -39,7 +39,7 @@ Module DataAccessHelpers
                         fields(1).Value = _Channels.Tables(0).Rows.Count + 1
                         fields(2).FieldName = StringTable.ResolveString(519411727)
                         fields(2).Value = _Channels.Tables(0).Rows.Count + 1
-                        ChannelId = AppContext.Database.km(StringTable.ResolveString(519406792), fields)
+                        ChannelId = AppContext.Database.InsertRow(StringTable.ResolveString(519406792), fields)
                     End If
                 End If
             End If
@@ -69,7 +69,7 @@ Module DataAccessHelpers
 
         ' Reading Rows(0) throws when the query returns no rows, and the catch passes that
         ' exception on to the caller.
-        If AppContext.Database.kk(_Stats, StringTable.ResolveString(519437653), StringTable.ResolveString(519437685)) Then
+        If AppContext.Database.FillTable(_Stats, StringTable.ResolveString(519437653), StringTable.ResolveString(519437685)) Then
             Try
                 'get values
                 StatusInfo = _Stats.Tables(0).Rows(0)(StringTable.ResolveString(519437671))

@@ -3,31 +3,31 @@ Imports System.IO
 
 ''' <summary>
 ''' The local database of categories and links: an SQLite file, created from Schema.sql (shipped
-''' beside the program) when it does not exist yet. Each call opens kc when it is closed and closes
-''' it again afterwards, so a caller that opened kc itself finds it still open.
+''' beside the program) when it does not exist yet. Each call opens Connection when it is closed and
+''' closes it again afterwards, so a caller that opened Connection itself finds it still open.
 ''' </summary>
 Friend Class LinkDatabase
-    Public ReadOnly kc As SQLiteConnection
+    Public ReadOnly Connection As SQLiteConnection
 
     Public Sub New(ByVal strFileName As String)
         Dim booCreate As Boolean = Not File.Exists(strFileName)
         Directory.CreateDirectory(Path.GetDirectoryName(strFileName))
-        kc = New SQLiteConnection("Data Source=" & strFileName)
-        If booCreate Then kj(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schema.sql")))
+        Connection = New SQLiteConnection("Data Source=" & strFileName)
+        If booCreate Then Execute(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Schema.sql")))
     End Sub
 
     Private Function Run(Of T)(ByVal oWork As Func(Of T)) As T
-        Dim booOpened As Boolean = kc.State = ConnectionState.Closed
-        If booOpened Then kc.Open()
+        Dim booOpened As Boolean = Connection.State = ConnectionState.Closed
+        If booOpened Then Connection.Open()
         Try
             Return oWork()
         Finally
-            If booOpened Then kc.Close()
+            If booOpened Then Connection.Close()
         End Try
     End Function
 
     Private Function NewCommand(ByVal strSQL As String, ByVal oFields() As SqlHelpers.SqlParameter) As SQLiteCommand
-        Dim oCommand As New SQLiteCommand(strSQL, kc)
+        Dim oCommand As New SQLiteCommand(strSQL, Connection)
         For i As Integer = 0 To If(oFields Is Nothing, -1, oFields.Length - 1)
             oCommand.Parameters.AddWithValue("@p" & i, If(oFields(i).IsDate, CDate(oFields(i).Value), oFields(i).Value))
         Next
@@ -43,13 +43,13 @@ Friend Class LinkDatabase
     End Function
 
     ''' <summary>Fills the table strTableName of ds with the rows of strSQL; False when the query fails.</summary>
-    Public Function kk(ByVal ds As DataSet, ByVal strTableName As String, ByVal strSQL As String) As Boolean
+    Public Function FillTable(ByVal ds As DataSet, ByVal strTableName As String, ByVal strSQL As String) As Boolean
         Return Fill(ds, strTableName, strSQL, MissingSchemaAction.Add)
     End Function
 
     ''' <summary>Fills ds with the table's rows in strOrderBy order.</summary>
     Public Function GetDS(ByVal ds As DataSet, ByVal strTable As String, ByVal strOrderBy As String) As Boolean
-        Return kk(ds, strTable, "SELECT * FROM " & strTable & " ORDER BY " & strOrderBy)
+        Return FillTable(ds, strTable, "SELECT * FROM " & strTable & " ORDER BY " & strOrderBy)
     End Function
 
     ''' <summary>Fills ds with the table's rows and its key, replacing the rows it held.</summary>
@@ -61,7 +61,7 @@ Friend Class LinkDatabase
     Private Function Fill(ByVal ds As DataSet, ByVal strTable As String, ByVal strSQL As String, ByVal oSchema As MissingSchemaAction) As Boolean
         Try
             Run(Function()
-                    Using oAdapter As New SQLiteDataAdapter(strSQL, kc)
+                    Using oAdapter As New SQLiteDataAdapter(strSQL, Connection)
                         oAdapter.MissingSchemaAction = oSchema
                         Return oAdapter.Fill(ds, strTable)
                     End Using
@@ -73,17 +73,17 @@ Friend Class LinkDatabase
     End Function
 
     ''' <summary>Executes strSQL and returns the rows it changed.</summary>
-    Public Function kj(ByVal strSQL As String) As Integer
+    Public Function Execute(ByVal strSQL As String) As Integer
         Return Execute(strSQL, Nothing)
     End Function
 
     ''' <summary>Inserts one row of fields into the table and returns its new id.</summary>
-    Public Function km(ByVal strTable As String, ByVal oFields() As SqlHelpers.SqlParameter) As Long
+    Public Function InsertRow(ByVal strTable As String, ByVal oFields() As SqlHelpers.SqlParameter) As Long
         Dim strNames As String = String.Join(", ", oFields.Select(Function(f) f.FieldName))
         Dim strValues As String = String.Join(", ", oFields.Select(Function(f, i) "@p" & i))
         Return Run(Function()
                        Execute("INSERT INTO " & strTable & " (" & strNames & ") VALUES (" & strValues & ")", oFields)
-                       Return kc.LastInsertRowId
+                       Return Connection.LastInsertRowId
                    End Function)
     End Function
 

@@ -13,7 +13,7 @@ Public Class frmCategoryOrder
 
     Private Sub frmCategoryOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim oDS As New DataSet
-        If AppState.Database.kk(oDS, "CATEGORY", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then
+        If AppState.Database.FillTable(oDS, "CATEGORY", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then
             For Each oRD As DataRow In oDS.Tables(0).Rows
                 Dim oListViewItem As New ListViewItem
                 oListViewItem.Text = oRD.Item("CATEGORY_ID")
@@ -23,7 +23,7 @@ Public Class frmCategoryOrder
         End If
 
         oDS = New DataSet
-        If AppState.Database.kk(oDS, "LINK_ORDER", "SELECT LINK_ORDER.CATEGORY_ID, CATEGORY_NAME FROM LINK_ORDER JOIN CATEGORY ON CATEGORY.CATEGORY_ID = LINK_ORDER.CATEGORY_ID ORDER BY LINK_ORDER.CATEGORY_ORDER") Then
+        If AppState.Database.FillTable(oDS, "LINK_ORDER", "SELECT LINK_ORDER.CATEGORY_ID, CATEGORY_NAME FROM LINK_ORDER JOIN CATEGORY ON CATEGORY.CATEGORY_ID = LINK_ORDER.CATEGORY_ID ORDER BY LINK_ORDER.CATEGORY_ORDER") Then
             For Each oRD As DataRow In oDS.Tables(0).Rows
                 Dim oListViewItem As New ListViewItem
                 oListViewItem.Text = oRD.Item("CATEGORY_ID")
@@ -79,7 +79,7 @@ Public Class frmCategoryOrder
         ' GetReordered stays False until a drag, a menu move or a sort, so closing an untouched
         ' list writes nothing.
         If ListViewEx1.GetReordered() Then
-            AppState.Database.kc.Open()
+            AppState.Database.Connection.Open()
             For Each olvi As ListViewItem In ListViewEx1.Items
                 ' The label index is taken before i is incremented, while the stored order uses
                 ' the incremented value. The first row therefore sets label 0 and CATEGORY_ORDER
@@ -90,7 +90,7 @@ Public Class frmCategoryOrder
                 Dim oSQLiteCommand As SQLiteCommand
                 Try
                     Dim strSQLCommand As String = "UPDATE CATEGORY SET CATEGORY_ORDER = @order WHERE CATEGORY_ID = @id"
-                    oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.kc)
+                    oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.Connection)
                     oSQLiteCommand.Parameters.AddWithValue("@order", i)
                     oSQLiteCommand.Parameters.AddWithValue("@id", olvi.SubItems.Item(colCategoryID.Index).Text)
                     Dim returnCode As Integer = 0
@@ -98,24 +98,24 @@ Public Class frmCategoryOrder
                     oSQLiteCommand.Dispose()
                 Catch ex As Exception
                     oSQLiteCommand = Nothing
-                    AppState.Database.kc.Close()
+                    AppState.Database.Connection.Close()
                     Throw ex
                 End Try
 
             Next
 
-            AppState.Database.kc.Close()
+            AppState.Database.Connection.Close()
         End If
 
         If ListViewEx2.GetReordered() Then
-            AppState.Database.kc.Open()
+            AppState.Database.Connection.Open()
             i = 0
             For Each olvi As ListViewItem In ListViewEx2.Items
                 i = i + 1
                 Dim oSQLiteCommand As SQLiteCommand
                 Try
                     Dim strSQLCommand As String = "UPDATE LINK_ORDER SET CATEGORY_ORDER = @order WHERE CATEGORY_ID = @id"
-                    oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.kc)
+                    oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.Connection)
                     oSQLiteCommand.Parameters.AddWithValue("@order", i)
                     oSQLiteCommand.Parameters.AddWithValue("@id", olvi.SubItems.Item(colCategoryID.Index).Text)
                     Dim returnCode As Integer = 0
@@ -123,15 +123,15 @@ Public Class frmCategoryOrder
                     oSQLiteCommand.Dispose()
 
                     'update link order now because the array position is the correct ordering
-                    AppState.Database.kj("UPDATE LINK_ORDER SET LINK_ORDER = " & i & " WHERE CATEGORY_ID = " & olvi.SubItems.Item(colCategoryID2.Index).Text)
+                    AppState.Database.Execute("UPDATE LINK_ORDER SET LINK_ORDER = " & i & " WHERE CATEGORY_ID = " & olvi.SubItems.Item(colCategoryID2.Index).Text)
                 Catch ex As Exception
                     oSQLiteCommand = Nothing
-                    AppState.Database.kc.Close()
+                    AppState.Database.Connection.Close()
                     Throw ex
                 End Try
             Next
 
-            AppState.Database.kc.Close()
+            AppState.Database.Connection.Close()
             ' Runs only after the second list has been written, so that order is saved before it
             ' is applied.
             Globals.ProfileStore.tx()

@@ -31,7 +31,7 @@ Public Class frmMain
         pnlCategories.Controls.Clear()
         si.Clear()
         ds_Categories = New DataSet
-        If Not AppState.Database.kk(ds_Categories, "CATEGORY", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then Exit Sub
+        If Not AppState.Database.FillTable(ds_Categories, "CATEGORY", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then Exit Sub
         For Each oRow As DataRow In ds_Categories.Tables(0).Rows
             Dim oButton As New Button With {.Text = CStr(oRow("CATEGORY_NAME")), .Size = objButtonSize, .AutoSize = objButtonAutoSize, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
             AddHandler oButton.Click, AddressOf CategoryButton_Click
@@ -114,7 +114,7 @@ Public Class frmMain
         oFields(4).FieldName = "COL_DATE_ADDED"
         oFields(4).Value = Now
         oFields(4).IsDate = True
-        AppState.Database.km("tblSearchLinks", oFields)
+        AppState.Database.InsertRow("tblSearchLinks", oFields)
         ShowLinks(strCategory)
     End Sub
 

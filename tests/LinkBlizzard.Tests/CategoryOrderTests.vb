@@ -14,7 +14,7 @@ Public Class CategoryOrderTests
     Private Shared Function Saved(ByVal strSql As String) As String()
         Return Run(Function()
                        Dim ds As New DataSet
-                       AppState.Database.kk(ds, "T", strSql)
+                       AppState.Database.FillTable(ds, "T", strSql)
                        Return ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
                    End Function)
     End Function
@@ -22,7 +22,7 @@ Public Class CategoryOrderTests
     ''' <summary>Changes the database, then opens the window afresh on it.</summary>
     Private Sub ReopenAfter(ByVal strSql As String)
         Run(Sub()
-                AppState.Database.kj(strSql)
+                AppState.Database.Execute(strSql)
                 Order.Dispose()
                 Order = New frmCategoryOrder
                 Order.Show()
@@ -99,7 +99,7 @@ Public Class CategoryOrderTests
     <Fact>
     Public Sub CloseOrAnUntouchedSaveWritesNothing()
         Dim strChanged = "UPDATE CATEGORY SET CATEGORY_ORDER = 9 WHERE CATEGORY_NAME = 'News'"
-        Run(Sub() AppState.Database.kj(strChanged))
+        Run(Sub() AppState.Database.Execute(strChanged))
         Run(Sub() Order.btnSave.PerformClick())
         Assert.Equal("News", Saved("SELECT CATEGORY_NAME FROM CATEGORY ORDER BY CATEGORY_ORDER").Last())
 

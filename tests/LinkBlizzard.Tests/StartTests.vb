@@ -5,7 +5,7 @@ Public Class StartTests
         StartFresh()
         Dim strFile = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard", "LinkBlizzard.db")
         Assert.True(File.Exists(strFile))
-        Run(Sub() AppState.Database.kj("UPDATE CATEGORY SET CATEGORY_ORDER = 0 WHERE CATEGORY_NAME = 'Tools'"))
+        Run(Sub() AppState.Database.Execute("UPDATE CATEGORY SET CATEGORY_ORDER = 0 WHERE CATEGORY_NAME = 'Tools'"))
         Run(Sub() AppState.ProfileStore.tx())
 
         Dim oNames = Run(Function() AppState.ProfileStore.si.Select(Function(b) b.Text).ToArray())

@@ -100,7 +100,7 @@ Friend Module Ui
                 For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
                     oForm.Dispose()
                 Next
-                If AppState.Database IsNot Nothing Then AppState.Database.kc.Dispose()
+                If AppState.Database IsNot Nothing Then AppState.Database.Connection.Dispose()
                 Data.SQLite.SQLiteConnection.ClearAllPools()
                 Dim strData = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard")
                 If Not booKeepData AndAlso Directory.Exists(strData) Then Directory.Delete(strData, True)
@@ -118,7 +118,7 @@ Friend Module Ui
     Function StoredLinks() As DataRow()
         Return Run(Function()
                        Dim ds As New DataSet
-                       AppState.Database.kk(ds, "Links", "SELECT * FROM tblSearchLinks ORDER BY LINK_ID")
+                       AppState.Database.FillTable(ds, "Links", "SELECT * FROM tblSearchLinks ORDER BY LINK_ID")
                        Return ds.Tables(0).Rows.Cast(Of DataRow).ToArray()
                    End Function)
     End Function
