@@ -21,8 +21,8 @@ Module AppState
 #End Region
 #Region "Paths and keys"
     ''' <summary>Key paths in the current user's registry under which the windows keep their settings.</summary>
-    Public Const fg As String = "Software"
-    Public Const UserAppPath As String = fg & "\LinkBlizzardv2"
+    Public Const SoftwareKey As String = "Software"
+    Public Const UserAppPath As String = SoftwareKey & "\LinkBlizzardv2"
     Public Const AppCommonSettingsDirectory As String = UserAppPath & "\"
     ''' <summary>The server connection parts, from the program's settings file.</summary>
     Public ReadOnly Property ConnectionSettings As Specialized.StringCollection
@@ -45,11 +45,8 @@ Module AppState
     Public Const strTextCategory As String = "Quick Add to "
     Public Const strTextSearch As String = "Show "
     Public Const strTextHideTaskbar As String = "Hide "
-    Friend LoadingWindow As frmLoadingWindow
     ''' <summary>The loading window, kept alive after the start for status lines.</summary>
-    Function acq() As frmLoadingWindow
-        Return LoadingWindow
-    End Function
+    Friend LoadingWindow As frmLoadingWindow
 #End Region
 #Region "Windows and database"
     ''' <summary>The main window with the category buttons.</summary>

@@ -65,7 +65,7 @@ Module DataAccessHelpers
         Dim LanAddress As String = String.Empty
         Dim SkypeName As String = String.Empty
 
-        AppContext.acq().CurrentStatus = StringTable.ResolveString(519437622)
+        AppContext.LoadingWindow.CurrentStatus = StringTable.ResolveString(519437622)
 
         ' Reading Rows(0) throws when the query returns no rows, and the catch passes that
         ' exception on to the caller.
@@ -125,7 +125,7 @@ Module DataAccessHelpers
         Dim _GameServerCmd As New MySqlCommand
         Dim _GameServer As New MySqlDataAdapter
 
-        AppContext.acq().CurrentStatus = StringTable.ResolveString(519437040)
+        AppContext.LoadingWindow.CurrentStatus = StringTable.ResolveString(519437040)
 
         'Establish connection
         Dim Connection As New MySqlConnection

@@ -31,7 +31,7 @@ Public Class frmCategoryOrder
                 ListViewEx2.Items.Add(oListViewItem)
             Next
         End If
-        Dim Keyref As String = Globals.fg & "\LinkBlizzardv2\CategoryOrder\"
+        Dim Keyref As String = Globals.SoftwareKey & "\LinkBlizzardv2\CategoryOrder\"
 
         _widthSetting.SetDatabasePath(Keyref)
         _widthSetting.SetTableName("category_order")
@@ -84,7 +84,7 @@ Public Class frmCategoryOrder
                 ' The label index is taken before i is incremented, while the stored order uses
                 ' the incremented value. The first row therefore sets label 0 and CATEGORY_ORDER
                 ' 1, and the third sets label 2 and order 3.
-                Globals.ProfileStore.si(i).Text = olvi.SubItems.Item(colCategoryName.Index).Text
+                Globals.ProfileStore.CategoryButtons(i).Text = olvi.SubItems.Item(colCategoryName.Index).Text
                 i = i + 1
 
                 Dim oSQLiteCommand As SQLiteCommand
@@ -134,7 +134,7 @@ Public Class frmCategoryOrder
             AppState.Database.Connection.Close()
             ' Runs only after the second list has been written, so that order is saved before it
             ' is applied.
-            Globals.ProfileStore.tx()
+            Globals.ProfileStore.LoadCategoryButtons()
         End If
 
 

@@ -6,7 +6,7 @@
 Public Class frmMain
     Public DockedForm As frmDockedAppActivator
     ''' <summary>The category buttons, in CATEGORY_ORDER order.</summary>
-    Public si As New List(Of Button)
+    Public CategoryButtons As New List(Of Button)
     Public strLastNodeSelected As String = String.Empty
     Private ds_Categories As New DataSet
     Private objButtonSize As Size
@@ -16,7 +16,7 @@ Public Class frmMain
         InitializeComponent()
         Me.Text = AppInfo.ProductName
         ApplyButtonPreferences(CInt(DefaultSettings.SecondSetting.Load(140)), CInt(DefaultSettings.ThirdSetting.Load(36)), CBool(DefaultSettings.FirstSetting.Load(False)), CBool(DefaultSettings.FourthSetting.Load(True)))
-        tx()
+        LoadCategoryButtons()
     End Sub
 
     ''' <summary>The search form's filter text, which the docked bar offers to show again.</summary>
@@ -27,15 +27,15 @@ Public Class frmMain
     End Property
 
     ''' <summary>Reloads the category buttons in their saved order.</summary>
-    Public Sub tx()
+    Public Sub LoadCategoryButtons()
         pnlCategories.Controls.Clear()
-        si.Clear()
+        CategoryButtons.Clear()
         ds_Categories = New DataSet
         If Not AppState.Database.FillTable(ds_Categories, "CATEGORY", "SELECT * FROM CATEGORY ORDER BY CATEGORY_ORDER") Then Exit Sub
         For Each oRow As DataRow In ds_Categories.Tables(0).Rows
             Dim oButton As New Button With {.Text = CStr(oRow("CATEGORY_NAME")), .Size = objButtonSize, .AutoSize = objButtonAutoSize, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
             AddHandler oButton.Click, AddressOf CategoryButton_Click
-            si.Add(oButton)
+            CategoryButtons.Add(oButton)
             pnlCategories.Controls.Add(oButton)
         Next
     End Sub
@@ -45,7 +45,7 @@ Public Class frmMain
         objButtonSize = New Size(width, height)
         objButtonAutoSize = autoSize
         pnlCategories.AutoScroll = autoScroll
-        For Each oButton As Button In si
+        For Each oButton As Button In CategoryButtons
             oButton.AutoSize = autoSize
             oButton.Size = objButtonSize
         Next

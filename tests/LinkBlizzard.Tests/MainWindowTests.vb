@@ -21,7 +21,7 @@ Public Class MainWindowTests
         QuickAdd("News", "https://news.example/")
         QuickAdd("Tools", "https://tools.example/")
 
-        Run(Sub() Main.si(3).PerformClick())
+        Run(Sub() Main.CategoryButtons(3).PerformClick())
 
         Assert.Equal("Tools", AppState.mstrCategory)
         Assert.Equal({"https://tools.example/"}, Run(Function() Main.lvCategoryLinks.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()))
@@ -152,17 +152,17 @@ Public Class MainWindowTests
                       oOptions.ButtonWidthInput.Value = 200
                       oOptions.AutoScrollCheck.Checked = False
                       oOptions.ApplyButton.PerformClick()
-                      intPreview = Main.si(0).Width
+                      intPreview = Main.CategoryButtons(0).Width
                       oOptions.CancelButton.PerformClick()
                   End Sub, Sub() Main.tsmiOptions.PerformClick())
         Assert.Equal(200, intPreview)
-        Assert.Equal(140, Run(Function() Main.si(0).Width))
+        Assert.Equal(140, Run(Function() Main.CategoryButtons(0).Width))
         Assert.True(Run(Function() Main.pnlCategories.AutoScroll))
 
         DefaultSettings.SecondSetting.Save(180, True)
         DefaultSettings.ThirdSetting.Save(40, True)
         StartFresh(booKeepData:=True)
-        Assert.Equal(New Size(180, 40), Run(Function() AppState.ProfileStore.si(4).Size))
+        Assert.Equal(New Size(180, 40), Run(Function() AppState.ProfileStore.CategoryButtons(4).Size))
     End Sub
 
     <Fact>
