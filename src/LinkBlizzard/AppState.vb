@@ -50,7 +50,7 @@ Module AppState
 #End Region
 #Region "Windows and database"
     ''' <summary>The main window with the category buttons.</summary>
-    Public ProfileStore As frmMain
+    Public MainWindow As frmMain
     Public SearchLinksForm As frmSearchLinks
     Public Database As LinkDatabase
 #End Region

@@ -9,7 +9,7 @@ Module Startup
     Sub Main()
         Application.EnableVisualStyles()
         Start()
-        Application.Run(AppState.ProfileStore)
+        Application.Run(AppState.MainWindow)
     End Sub
 
     Sub Start()
@@ -30,8 +30,8 @@ Module Startup
 
         AppState.LoadingWindow.CurrentStatus = "Opening the windows ..."
         AppState.SearchLinksForm = New frmSearchLinks
-        AppState.ProfileStore = New frmMain
-        AppState.ProfileStore.DockedForm = New frmDockedAppActivator
+        AppState.MainWindow = New frmMain
+        AppState.MainWindow.DockedForm = New frmDockedAppActivator
 
         AppState.LoadingWindow.Hide()
     End Sub

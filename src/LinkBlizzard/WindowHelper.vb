@@ -4,7 +4,7 @@
 Module WindowHelper
     Sub PositionWindow(ByVal handle As IntPtr)
         Dim oForm As Form = CType(Control.FromHandle(handle), Form)
-        Dim oBar As Rectangle = AppState.ProfileStore.DockedForm.Bounds
+        Dim oBar As Rectangle = AppState.MainWindow.DockedForm.Bounds
         Select Case AppState.DockHideMode
             Case AppState.DockPosition.DockLeft
                 oForm.Left = oBar.Right

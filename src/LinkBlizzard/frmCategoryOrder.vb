@@ -84,7 +84,7 @@ Public Class frmCategoryOrder
                 ' The label index is taken before i is incremented, while the stored order uses
                 ' the incremented value. The first row therefore sets label 0 and CATEGORY_ORDER
                 ' 1, and the third sets label 2 and order 3.
-                Globals.ProfileStore.CategoryButtons(i).Text = olvi.SubItems.Item(colCategoryName.Index).Text
+                Globals.MainWindow.CategoryButtons(i).Text = olvi.SubItems.Item(colCategoryName.Index).Text
                 i = i + 1
 
                 Dim oSQLiteCommand As SQLiteCommand
@@ -134,7 +134,7 @@ Public Class frmCategoryOrder
             AppState.Database.Connection.Close()
             ' Runs only after the second list has been written, so that order is saved before it
             ' is applied.
-            Globals.ProfileStore.LoadCategoryButtons()
+            Globals.MainWindow.LoadCategoryButtons()
         End If
 
 

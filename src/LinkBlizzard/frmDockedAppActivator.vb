@@ -19,10 +19,10 @@ Public Class frmDockedAppActivator
     ''' </summary>
     Private Sub frmDockedAppActivator_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, ContextMenuStrip1.Opening
         Me.tsmiQuickAdd.Text = strTextCategory + AppContext.mstrCategory
-        If AppInfo.ProfileStore.LastSearch = String.Empty Then
+        If AppInfo.MainWindow.LastSearch = String.Empty Then
             Me.tsmiShowCategory.Text = strTextSearch + AppContext.mstrCategory
         Else
-            Me.tsmiShowCategory.Text = strTextSearch + AppInfo.ProfileStore.LastSearch
+            Me.tsmiShowCategory.Text = strTextSearch + AppInfo.MainWindow.LastSearch
         End If
 
         Me.tsmiAppHideTaskbar.Text = strTextHideTaskbar + AppInfo.ProductName
@@ -39,9 +39,9 @@ Public Class frmDockedAppActivator
     End Sub
 
     Private Sub tsmiAppHide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAppHide.Click
-        AppInfo.ProfileStore.SetShowInTaskbar()
-        If AppInfo.ProfileStore.DockedForm.Visible Then
-            AppInfo.ProfileStore.DockedForm.Hide()
+        AppInfo.MainWindow.SetShowInTaskbar()
+        If AppInfo.MainWindow.DockedForm.Visible Then
+            AppInfo.MainWindow.DockedForm.Hide()
         End If
         If AppInfo.SearchLinksForm.Visible Then
             AppInfo.SearchLinksForm.Hide()
@@ -87,32 +87,32 @@ Public Class frmDockedAppActivator
     End Sub
 
     Private Sub ShowApp()
-        AppInfo.ProfileStore.ActivatorClick()
-        WindowHelper.PositionWindow(AppInfo.ProfileStore.Handle)
+        AppInfo.MainWindow.ActivatorClick()
+        WindowHelper.PositionWindow(AppInfo.MainWindow.Handle)
     End Sub
 
     Private Sub tsmiQuickAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQuickAdd.Click
-        AppInfo.ProfileStore.AddWithoutDetails(AppContext.mstrCategory)
+        AppInfo.MainWindow.AddWithoutDetails(AppContext.mstrCategory)
     End Sub
 
     Private Sub tsmiAddWithDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAddWithDetails.Click
-        AppInfo.ProfileStore.AddWithDetails(AppContext.mstrCategory)
+        AppInfo.MainWindow.AddWithDetails(AppContext.mstrCategory)
     End Sub
 
     Private Sub tsmiShowCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiShowCategory.Click
         ' A non-empty last search wins. Otherwise the current category is searched.
-        If Len(AppInfo.ProfileStore.LastSearch) > 0 Then
-            If AppInfo.ProfileStore.LastSearch <> AppContext.mstrCategory Then
-                AppInfo.ProfileStore.SearchForLinks(AppInfo.ProfileStore.LastSearch)
+        If Len(AppInfo.MainWindow.LastSearch) > 0 Then
+            If AppInfo.MainWindow.LastSearch <> AppContext.mstrCategory Then
+                AppInfo.MainWindow.SearchForLinks(AppInfo.MainWindow.LastSearch)
             Else
-                AppInfo.ProfileStore.SearchForLinks(AppContext.mstrCategory)
+                AppInfo.MainWindow.SearchForLinks(AppContext.mstrCategory)
             End If
         Else
-            AppInfo.ProfileStore.SearchForLinks(AppContext.mstrCategory)
+            AppInfo.MainWindow.SearchForLinks(AppContext.mstrCategory)
         End If
     End Sub
 
     Private Sub tsmiAppExitApp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAppExitApp.Click
-        AppInfo.ProfileStore.ExitApp()
+        AppInfo.MainWindow.ExitApp()
     End Sub
 End Class

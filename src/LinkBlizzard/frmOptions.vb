@@ -163,10 +163,10 @@ Public Class frmOptions
 
             AppContext.DockHideMode = objApplyMode
             DefaultSettings.FifthSetting.Save(AppContext.DockHideMode, True)
-            AppInfo.ProfileStore.ApplyDockHideMode()
-            AppInfo.ProfileStore.PanelCollapser.Visible = True
+            AppInfo.MainWindow.ApplyDockHideMode()
+            AppInfo.MainWindow.PanelCollapser.Visible = True
         Else
-            AppInfo.ProfileStore.PanelCollapser.Visible = False
+            AppInfo.MainWindow.PanelCollapser.Visible = False
         End If
 
         If AutoShowTaskbarCheck.Checked <> AppContext.AutoShowWhenTaskbarClicked Then
@@ -331,8 +331,8 @@ Public Class frmOptions
 
             ' The hidden window is hidden at once, not when Save is clicked, and Cancel does not
             ' show it again.
-            If AppInfo.ProfileStore.DockedForm.Visible Then
-                AppInfo.ProfileStore.DockedForm.Hide()
+            If AppInfo.MainWindow.DockedForm.Visible Then
+                AppInfo.MainWindow.DockedForm.Hide()
             End If
         End If
     End Sub

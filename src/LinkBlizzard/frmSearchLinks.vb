@@ -400,8 +400,8 @@ Public Class frmSearchLinks
 
     Private Sub OpenInCategory(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiOpenInCategory.Click
         If lvSearchLinks.FocusedItem Is Nothing Then Exit Sub
-        Globals.ProfileStore.strLastNodeSelected = lvSearchLinks.FocusedItem.SubItems(colCategory.Index).Text
-        Globals.ProfileStore.OpenInLibrary(Globals.ProfileStore.strLastNodeSelected)
-        Globals.ProfileStore.lvCategoryLinks.LinkID = CLng(lvSearchLinks.FocusedItem.Tag)
+        Globals.MainWindow.strLastNodeSelected = lvSearchLinks.FocusedItem.SubItems(colCategory.Index).Text
+        Globals.MainWindow.OpenInLibrary(Globals.MainWindow.strLastNodeSelected)
+        Globals.MainWindow.lvCategoryLinks.LinkID = CLng(lvSearchLinks.FocusedItem.Tag)
     End Sub
 End Class

@@ -48,7 +48,7 @@ Public Class CategoryOrderTests
         Run(Sub() Order.btnSave.PerformClick())
 
         Assert.Equal(oExpected, Saved("SELECT CATEGORY_NAME FROM CATEGORY ORDER BY CATEGORY_ORDER"))
-        Assert.Equal(oExpected, Run(Function() AppState.ProfileStore.CategoryButtons.Select(Function(b) b.Text).ToArray()))
+        Assert.Equal(oExpected, Run(Function() AppState.MainWindow.CategoryButtons.Select(Function(b) b.Text).ToArray()))
         Assert.True(Run(Function() Order.IsDisposed))
     End Sub
 
@@ -87,13 +87,13 @@ Public Class CategoryOrderTests
                 oItem.Remove()
                 Order.ListViewEx2.Items.Add(oItem)
                 Order.ListViewEx2.SetReordered(True)
-                AppState.ProfileStore.CategoryButtons(0).Text = "stale"
+                AppState.MainWindow.CategoryButtons(0).Text = "stale"
                 Order.btnSave.PerformClick()
             End Sub)
 
         Assert.Equal({"4", "3", "2", "1", "5"}, Saved("SELECT CATEGORY_ID FROM LINK_ORDER ORDER BY CATEGORY_ORDER"))
         Assert.Equal({"4", "3", "2", "1", "5"}, Saved("SELECT CATEGORY_ID FROM LINK_ORDER ORDER BY LINK_ORDER"))
-        Assert.Equal("News", Run(Function() AppState.ProfileStore.CategoryButtons(0).Text))
+        Assert.Equal("News", Run(Function() AppState.MainWindow.CategoryButtons(0).Text))
     End Sub
 
     <Fact>

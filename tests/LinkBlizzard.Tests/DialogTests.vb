@@ -53,7 +53,7 @@ Public Class DialogTests
                       Dim oFunding = CType(f, frmProductFunding)
                       oSeen.AddRange({oFunding.Text, oFunding.Label1.Text})
                       oFunding.btnClose.PerformClick()
-                  End Sub, Sub() AppState.ProfileStore.tsmiProductFunding.PerformClick())
+                  End Sub, Sub() AppState.MainWindow.tsmiProductFunding.PerformClick())
 
         Assert.Equal("Product Funding v2", oSeen(0))
         Assert.StartsWith("Link Blizzard is free to use.", oSeen(1))

@@ -5,7 +5,7 @@ Public Class MainWindowTests
 
     Public Sub New()
         StartFresh()
-        Main = AppState.ProfileStore
+        Main = AppState.MainWindow
         Bar = Main.DockedForm
     End Sub
 
@@ -162,7 +162,7 @@ Public Class MainWindowTests
         DefaultSettings.SecondSetting.Save(180, True)
         DefaultSettings.ThirdSetting.Save(40, True)
         StartFresh(booKeepData:=True)
-        Assert.Equal(New Size(180, 40), Run(Function() AppState.ProfileStore.CategoryButtons(4).Size))
+        Assert.Equal(New Size(180, 40), Run(Function() AppState.MainWindow.CategoryButtons(4).Size))
     End Sub
 
     <Fact>

@@ -69,9 +69,9 @@ Public Class OptionsTests
         Assert.Equal(CInt(AppState.DockPosition.DockBottom), Stored("DockHideMode"))
         Assert.Equal(1, Stored("AutoShowWhenTaskbarClicked"))
         Assert.Equal("News", Stored("DefaultCategory"))
-        Assert.True(Run(Function() AppState.ProfileStore.DockedForm.Visible AndAlso Not AppState.ProfileStore.Visible))
-        Run(Sub() AppState.ProfileStore.Show())
-        Assert.True(Run(Function() AppState.ProfileStore.PanelCollapser.Visible))
+        Assert.True(Run(Function() AppState.MainWindow.DockedForm.Visible AndAlso Not AppState.MainWindow.Visible))
+        Run(Sub() AppState.MainWindow.Show())
+        Assert.True(Run(Function() AppState.MainWindow.PanelCollapser.Visible))
     End Sub
 
     <Fact>

@@ -17,7 +17,7 @@ Public Class SearchLinksTests
         StartFresh()
         QuickAdd("News", "https://Alpha.example/News")
         QuickAdd("Tools", "https://beta.example/tools")
-        Answering(Typing("https://gamma.example/"), Sub() AppState.ProfileStore.AddWithDetails("Tools"))
+        Answering(Typing("https://gamma.example/"), Sub() AppState.MainWindow.AddWithDetails("Tools"))
         Search = Run(Function()
                          AppState.SearchLinksForm.Show()
                          Return AppState.SearchLinksForm

@@ -6,9 +6,9 @@ Public Class StartTests
         Dim strFile = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard", "LinkBlizzard.db")
         Assert.True(File.Exists(strFile))
         Run(Sub() AppState.Database.Execute("UPDATE CATEGORY SET CATEGORY_ORDER = 0 WHERE CATEGORY_NAME = 'Tools'"))
-        Run(Sub() AppState.ProfileStore.LoadCategoryButtons())
+        Run(Sub() AppState.MainWindow.LoadCategoryButtons())
 
-        Dim oNames = Run(Function() AppState.ProfileStore.CategoryButtons.Select(Function(b) b.Text).ToArray())
+        Dim oNames = Run(Function() AppState.MainWindow.CategoryButtons.Select(Function(b) b.Text).ToArray())
         Assert.Equal({"Tools", "News", "Reference", "Shopping", "Entertainment"}, oNames)
         Assert.False(Run(Function() AppState.LoadingWindow.Visible))
     End Sub

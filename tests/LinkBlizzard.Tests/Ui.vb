@@ -110,7 +110,7 @@ Friend Module Ui
                     CType(oField.GetValue(Nothing), RegistrySetting).Save(Nothing, False)
                 Next
                 Startup.Start()
-                AppState.ProfileStore.Show()
+                AppState.MainWindow.Show()
             End Sub)
     End Sub
 
@@ -127,7 +127,7 @@ Friend Module Ui
     Sub QuickAdd(ByVal strCategory As String, ByVal strURL As String)
         Run(Sub()
                 Clipboard.SetText(strURL)
-                AppState.ProfileStore.AddWithoutDetails(strCategory)
+                AppState.MainWindow.AddWithoutDetails(strCategory)
             End Sub)
     End Sub
 
