@@ -8,7 +8,7 @@ Module AppState
     Public Const ProductName As String = "Link Blizzard"
     Public Const ProductVersion As String = "LinkBlizzard"
     Public Const Company As String = "LinkBlizzard"
-    Public Const SuB_Company As String = "LinkBlizzard"
+    Public Const SubCompany As String = "LinkBlizzard"
     ''' <summary>Release date as MM/DD/YYYY; frmAbout reads it by position.</summary>
     Public Const Version As String = "03/15/2012"
     Public Const BuildNumber As String = "2.0.0"

@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 
 Module DataAccessHelpers
 
-    Function LookupOrInsertId(ByVal chname As String, ByVal Reverse As Boolean) As Long
+    Function LookupOrInsertId(ByVal chname As String, ByVal InsertIfMissing As Boolean) As Long
         ' Len of Nothing is 0, so Nothing also returns -1.
         If Len(chname) = 0 Then Return -1
 
@@ -22,15 +22,13 @@ Module DataAccessHelpers
                 End If
             Next
 
-            ' When no row matches and Reverse is False, the result is 0, which is distinct from
-            ' the -1 returned for an empty name or a failed query.
+            ' When no row matches and InsertIfMissing is False, the result is 0, which is distinct
+            ' from the -1 returned for an empty name or a failed query.
             If IsChIn = False Then
-                If Reverse Then
-                    Dim table As Integer = -1
+                If InsertIfMissing Then
                     Dim fields(2) As SqlHelpers.SqlParameter
-                    Dim ch As String = StringTable.ResolveString(519437793)
                     ' If this query fails, nothing is inserted and 0 is returned.
-                    If AppContext.Database.FillTable(_Channels, ch, StringTable.ResolveString(519406792)) Then
+                    If AppContext.Database.FillTable(_Channels, StringTable.ResolveString(519437793), StringTable.ResolveString(519406792)) Then
                         fields(0).FieldName = StringTable.ResolveString(519417164)
                         fields(0).Value = chname
                         fields(1).FieldName = StringTable.ResolveString(519437570)

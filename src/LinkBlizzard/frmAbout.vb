@@ -23,20 +23,20 @@ Public Class frmAbout
 
         Dim appCompany As String = String.Empty
 
-        ' When the two company values differ, SuB_Company follows Company.
-        If Globals.Company = Globals.SuB_Company Then
+        ' When the two company values differ, SubCompany follows Company.
+        If Globals.Company = Globals.SubCompany Then
             appCompany = Globals.Company
         Else
-            appCompany = Globals.Company & " (" & Globals.SuB_Company & ")"
+            appCompany = Globals.Company & " (" & Globals.SubCompany & ")"
         End If
 
         ' Globals.Version is read by position: characters 1-2 give the month, 4-5 the day and the
         ' last four the year, so "03/15/2012" gives 15 March 2012. A non-numeric part makes CInt
         ' throw, and DateSerial rolls an out-of-range month or day forward.
-        Dim strDate As Integer = CInt(Strings.Left(Globals.Version, 2))
-        Dim strDayOfMonth As Integer = CInt(Mid(Globals.Version, 4, 2))
-        Dim strYear As Integer = CInt(Strings.Right(Globals.Version, 4))
-        Dim dteReleaseDate As Date = DateSerial(strYear, strDate, strDayOfMonth)
+        Dim intMonth As Integer = CInt(Strings.Left(Globals.Version, 2))
+        Dim intDayOfMonth As Integer = CInt(Mid(Globals.Version, 4, 2))
+        Dim intYear As Integer = CInt(Strings.Right(Globals.Version, 4))
+        Dim dteReleaseDate As Date = DateSerial(intYear, intMonth, intDayOfMonth)
 
         lblProductName.Text = Globals.ProductVersion
         lblCopyright.Text = "Copyright © " & Globals.CopyrightPeriod & ", " & appCompany
@@ -50,7 +50,7 @@ Public Class frmAbout
         System.Diagnostics.Process.Start(e.Link.LinkData)
     End Sub
 
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 

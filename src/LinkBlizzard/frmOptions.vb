@@ -150,7 +150,7 @@ Public Class frmOptions
     ''' Button size and scroll settings are always written. Dock mode, taskbar auto-show and
     ''' category are written only when they differ from the current AppContext values.
     ''' </summary>
-    Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         DefaultSettings.SecondSetting.Save(ButtonWidthInput.Value, True)
         DefaultSettings.ThirdSetting.Save(ButtonHeightInput.Value, True)
 
@@ -246,7 +246,7 @@ Public Class frmOptions
     ''' Sends the current values to listeners without saving them. The button stays hidden until
     ''' another size or scroll change.
     ''' </summary>
-    Private Sub btnApply_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
+    Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         RaiseEvent ApplyButtonPreferences(CType(ButtonWidthInput.Value, Integer), CType(ButtonHeightInput.Value, Integer), AutoSizeRadio.Checked, AutoScrollCheck.Checked)
         ApplyButton.Visible = False
     End Sub

@@ -13,8 +13,8 @@ Public Class frmSearchLinks
     Friend _topSetting As New FormSetting
     Friend _leftSetting As New FormSetting
 
-    Friend _linkColumnWidthSetting As New FormSetting
     Friend _titleColumnWidthSetting As New FormSetting
+    Friend _urlColumnWidthSetting As New FormSetting
     Friend _categoryColumnWidthSetting As New FormSetting
     Friend _dateColumnWidthSetting As New FormSetting
 
@@ -34,7 +34,8 @@ Public Class frmSearchLinks
             pnlSearch.Height = 42
         End If
 
-        ' This text must match the default passed at 373 and the text tested at 494.
+        ' This text must match the browser setting's default below and the text tested in
+        ' lvSearchLinks_ItemActivate.
         cboBrowsers.Items.Add("Default Browser")
 
         Dim b As Browsers.BrowserEntry
@@ -73,18 +74,18 @@ Public Class frmSearchLinks
         _leftSetting.SetColumnName("LEFT")
         _leftSetting.SetValueType("Integer")
 
-        _linkColumnWidthSetting.SetDatabasePath(strRegKeyPath)
-        _linkColumnWidthSetting.SetTableName("Settings")
-        _linkColumnWidthSetting.SetColumnName("colLinks")
-        _linkColumnWidthSetting.SetValueType("Integer")
+        _titleColumnWidthSetting.SetDatabasePath(strRegKeyPath)
+        _titleColumnWidthSetting.SetTableName("Settings")
+        _titleColumnWidthSetting.SetColumnName("colLinks")
+        _titleColumnWidthSetting.SetValueType("Integer")
         _browserSetting.SetDatabasePath(strRegKeyPath)
         _browserSetting.SetTableName("Settings")
         _browserSetting.SetColumnName("SearchBrowser")
         _browserSetting.SetValueType("String")
-        _titleColumnWidthSetting.SetDatabasePath(strRegKeyPath)
-        _titleColumnWidthSetting.SetTableName("Settings")
-        _titleColumnWidthSetting.SetColumnName("colLinkTitle")
-        _titleColumnWidthSetting.SetValueType("Integer")
+        _urlColumnWidthSetting.SetDatabasePath(strRegKeyPath)
+        _urlColumnWidthSetting.SetTableName("Settings")
+        _urlColumnWidthSetting.SetColumnName("colLinkTitle")
+        _urlColumnWidthSetting.SetValueType("Integer")
         _categoryColumnWidthSetting.SetDatabasePath(strRegKeyPath)
         _categoryColumnWidthSetting.SetTableName("Settings")
         _categoryColumnWidthSetting.SetColumnName("colCategory")
@@ -103,10 +104,11 @@ Public Class frmSearchLinks
             CenterToScreen()
         End If
 
-        ' The setting field names do not match the columns they hold; these pairs must stay
-        ' identical to the saves in FormClosing.
-        colLinkTitle.Width = CInt(_linkColumnWidthSetting.Load(310))
-        colLinkURL.Width = CInt(_titleColumnWidthSetting.Load(340))
+        ' The stored value names do not match the columns they hold (colLinks keeps the title
+        ' width, colLinkTitle the URL width); these pairs must stay identical to the saves in
+        ' FormClosing.
+        colLinkTitle.Width = CInt(_titleColumnWidthSetting.Load(310))
+        colLinkURL.Width = CInt(_urlColumnWidthSetting.Load(340))
         colCategory.Width = CInt(_categoryColumnWidthSetting.Load(128))
         colDateAdded.Width = CInt(_dateColumnWidthSetting.Load(80))
 
@@ -134,8 +136,8 @@ Public Class frmSearchLinks
             _topSetting.Save(Me.Top, True)
             _leftSetting.Save(Me.Left, True)
         End If
-        _linkColumnWidthSetting.Save(colLinkTitle.Width, True)
-        _titleColumnWidthSetting.Save(colLinkURL.Width, True)
+        _titleColumnWidthSetting.Save(colLinkTitle.Width, True)
+        _urlColumnWidthSetting.Save(colLinkURL.Width, True)
         _categoryColumnWidthSetting.Save(colCategory.Width, True)
         _dateColumnWidthSetting.Save(colDateAdded.Width, True)
         _browserSetting.Save(strSearchBrowserName, True)
