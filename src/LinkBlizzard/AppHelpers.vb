@@ -87,8 +87,7 @@ Module AppHelpers
     End Function
     Sub PushListViewItemClone(ByRef _stackObject As Stack, _
            ByVal _listViewItem As ListViewItem)
-        Dim _ListItem As New ListViewItem
-        _ListItem = _listViewItem.Clone
+        Dim _ListItem As ListViewItem = _listViewItem.Clone
         ' Tag keeps the original row index so an undo can reinsert the copy where it was.
         _ListItem.Tag = _listViewItem.Index
         _stackObject.Push(_ListItem)

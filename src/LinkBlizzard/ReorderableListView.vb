@@ -45,7 +45,6 @@ Public NotInheritable Class ReorderableListView
     End Sub
 
     Protected Overrides Sub OnDragDrop(e As System.Windows.Forms.DragEventArgs)
-        Dim numItems As Integer = Me.SelectedItems.Count
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then 'If the object being dropped is a file
             RaiseEvent FileDropped(e)
 

@@ -48,14 +48,12 @@ Public Class _frmProgress
         Dim btn As Control = CType(sender, Control)
         btn.ForeColor = Color.Black
         btn.BackColor = AppInfo.ButtonHoverBackColor
-        btn = Nothing
     End Sub
 
     Private Sub ButtonMouseLeave(ByVal sender As Object, ByVal e As EventArgs)
         Dim btn As Control = CType(sender, Control)
         btn.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
         btn.BackColor = Color.FromKnownColor(KnownColor.Control)
-        btn = Nothing
     End Sub
 
     Private Sub btnProgressCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProgressCancel.Click

@@ -14,8 +14,6 @@ Public Class frmAppMsgEULA
     End Sub
 
     Private Sub frmAppMsgEULA_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim x As Form = Me
-
         If booShowCloseButton = True Then
             CloseAppMessageButton.Visible = False
             CloseEulaButton.Visible = True
@@ -31,7 +29,7 @@ Public Class frmAppMsgEULA
             MsgBox("Can not read EULA file: " & strEULAfn)
             ' Closing from Load ends the dialog before it is shown; Exit Sub skips the scroll and
             ' focus steps below.
-            x.Close()
+            Me.Close()
             Exit Sub
         End Try
 
@@ -73,14 +71,12 @@ Public Class frmAppMsgEULA
         Dim ctrl As Control = CType(sender, Control)
         ctrl.ForeColor = Color.Black
         ctrl.BackColor = AppInfo.ButtonHoverBackColor
-        ctrl = Nothing
     End Sub
 
     Private Sub SomeControl_MouseLeave(ByVal sender As Object, ByVal e As EventArgs)
         Dim ctrl As Control = CType(sender, Control)
         ctrl.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
         ctrl.BackColor = Color.FromKnownColor(KnownColor.Control)
-        ctrl = Nothing
     End Sub
 
     Private Sub btnAppMessageClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAppMessageButton.Click

@@ -93,8 +93,7 @@ Public Class frmCategoryOrder
                     oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.Connection)
                     oSQLiteCommand.Parameters.AddWithValue("@order", i)
                     oSQLiteCommand.Parameters.AddWithValue("@id", olvi.SubItems.Item(colCategoryID.Index).Text)
-                    Dim returnCode As Integer = 0
-                    returnCode = oSQLiteCommand.ExecuteNonQuery
+                    oSQLiteCommand.ExecuteNonQuery()
                     oSQLiteCommand.Dispose()
                 Catch ex As Exception
                     oSQLiteCommand = Nothing
@@ -118,8 +117,7 @@ Public Class frmCategoryOrder
                     oSQLiteCommand = New SQLiteCommand(strSQLCommand, AppState.Database.Connection)
                     oSQLiteCommand.Parameters.AddWithValue("@order", i)
                     oSQLiteCommand.Parameters.AddWithValue("@id", olvi.SubItems.Item(colCategoryID.Index).Text)
-                    Dim returnCode As Integer = 0
-                    returnCode = oSQLiteCommand.ExecuteNonQuery
+                    oSQLiteCommand.ExecuteNonQuery()
                     oSQLiteCommand.Dispose()
 
                     'update link order now because the array position is the correct ordering

@@ -154,8 +154,8 @@ Public Class frmOptions
         DefaultSettings.SecondSetting.Save(ButtonWidthInput.Value, True)
         DefaultSettings.ThirdSetting.Save(ButtonHeightInput.Value, True)
 
-        DefaultSettings.FirstSetting.Save(CBool(AutoSizeRadio.Checked), True)
-        DefaultSettings.FourthSetting.Save(CBool(AutoScrollCheck.Checked), True)
+        DefaultSettings.FirstSetting.Save(AutoSizeRadio.Checked, True)
+        DefaultSettings.FourthSetting.Save(AutoScrollCheck.Checked, True)
 
         ' ApplyDockHideMode runs only when the mode has changed, and PanelCollapser is shown only
         ' in that case.

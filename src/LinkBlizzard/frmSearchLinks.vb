@@ -161,7 +161,6 @@ Public Class frmSearchLinks
 
     Private Sub OpenInBrowser(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If lvSearchLinks.FocusedItem Is Nothing Then Exit Sub
-        Dim objProcess As New Process
         Dim strSelectedLinkURL As String = lvSearchLinks.FocusedItem.SubItems(colLinkURL.Index).Text
         ' Tag is read late-bound from the menu item that raised the event.
         Process.Start(sender.Tag, strSelectedLinkURL)
@@ -274,7 +273,6 @@ Public Class frmSearchLinks
     Public Sub SetLinkDateLastVisited(ByVal p_lngLinkID As Long)
         ' The count is read, raised by one (4 becomes 5) and written back with the visit time.
         Dim intLastVisitVal As Integer = AppState.Database.ReadValue("LINKVISITS_" & p_lngLinkID)
-        Dim intStatus As Integer = -1
         Dim objFields(1) As SqlHelpers.SqlParameter
         objFields(0).FieldName = "LINKDATELASTVISITED"
         objFields(0).Value = Now
@@ -282,9 +280,9 @@ Public Class frmSearchLinks
         objFields(1).FieldName = "LINKVISITS"
         objFields(1).Value = intLastVisitVal + 1
 
-        intStatus = AppState.Database.UpdateTable("tblSearchLinks", _
-                                           "LINK_ID = " _
-                                           & p_lngLinkID, objFields)
+        AppState.Database.UpdateTable("tblSearchLinks", _
+                               "LINK_ID = " _
+                               & p_lngLinkID, objFields)
     End Sub
 
     Private Sub btnClearFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFilter.Click

@@ -43,7 +43,6 @@ Public Class frmUpdate
         Dim objProcess As Process
         Dim objProcessStartInfo As ProcessStartInfo
         Dim strCommand As String
-        Dim i As Integer
 		Dim ex As Exception
 
         lblUpdateStatus.Text = "Starting Update Process ..."
@@ -78,7 +77,6 @@ Public Class frmUpdate
 				MsgBox("Can't un-install application")
 			End Try
 
-            i = 0
             ' Polls on the UI thread without DoEvents, so the window does not repaint until
             ' msiexec exits. When msiexec could not be started there is nothing to wait for.
             While objProcess IsNot Nothing AndAlso objProcess.HasExited = False
