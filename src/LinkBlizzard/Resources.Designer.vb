@@ -11,7 +11,7 @@ Namespace My.Resources
 <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "2.0.0.0"),  _
  Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-Friend Module LocalizedResources
+Friend Module Resources
     
     Private resourceMan As Global.System.Resources.ResourceManager
     
@@ -22,7 +22,7 @@ Friend Module LocalizedResources
     '''</summary>
     Friend Function GetResourceManager() As Global.System.Resources.ResourceManager
         If Object.ReferenceEquals(resourceMan, Nothing) Then
-            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("LinkBlizzard.Resources", GetType(LocalizedResources).Assembly)
+            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("LinkBlizzard.Resources", GetType(Resources).Assembly)
             resourceMan = temp
         End If
         Return resourceMan

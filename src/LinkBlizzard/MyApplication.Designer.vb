@@ -2,6 +2,6 @@ Option Strict On
 Option Explicit On
 
 
-Partial Friend NotInheritable Class MyApplication2
+Partial Friend NotInheritable Class MyApplication
     Inherits Global.Microsoft.VisualBasic.ApplicationServices.ApplicationBase
 End Class
