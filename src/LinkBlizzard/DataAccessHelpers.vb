@@ -864,7 +864,6 @@ Module DataAccessHelpers
         Dim request As WebRequest
         Dim response As HttpWebResponse
         Dim imageStream As Stream
-        Dim img As Object
 
         Try
             targetUri = New Uri(url)
@@ -877,8 +876,7 @@ Module DataAccessHelpers
                 imageStream = response.GetResponseStream()
                 ' The stream is left open, as GDI+ requires the source stream of Image.FromStream
                 ' to stay open for the lifetime of the image.
-                img = Image.FromStream(imageStream)
-                Return CType(img, Image)
+                Return Image.FromStream(imageStream)
             End If
         Catch ex As Exception
             ' Every failure path ends in Nothing, whichever message the exception carries.

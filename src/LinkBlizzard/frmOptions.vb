@@ -15,7 +15,6 @@ Public Class frmOptions
     Dim objw As Integer
     Dim objAutoSize As Boolean
     Dim objAutoScroll As Boolean
-    Dim objSize As New Size
     Dim objApplyMode As AppContext.DockPosition
     ''' <summary>
     ''' This starts equal to the current default, so Save writes the category only after a different
