@@ -3,13 +3,13 @@
 ''' taskbar focus and the default category.
 ''' </summary>
 Module DefaultSettings
-    Friend FirstSetting As SettingValue = NewSetting("AutoSize", "Boolean")
-    Friend SecondSetting As SettingValue = NewSetting("ButtonWidth", "Integer")
-    Friend ThirdSetting As SettingValue = NewSetting("ButtonHeight", "Integer")
-    Friend FourthSetting As SettingValue = NewSetting("AutoScroll", "Boolean")
-    Friend FifthSetting As SettingValue = NewSetting("DockHideMode", "Integer")
-    Friend SeventhSetting As SettingValue = NewSetting("AutoShowWhenTaskbarClicked", "Boolean")
-    Friend EighthSetting As SettingValue = NewSetting("DefaultCategory", "String")
+    Friend AutoSizeSetting As SettingValue = NewSetting("AutoSize", "Boolean")
+    Friend ButtonWidthSetting As SettingValue = NewSetting("ButtonWidth", "Integer")
+    Friend ButtonHeightSetting As SettingValue = NewSetting("ButtonHeight", "Integer")
+    Friend AutoScrollSetting As SettingValue = NewSetting("AutoScroll", "Boolean")
+    Friend DockHideModeSetting As SettingValue = NewSetting("DockHideMode", "Integer")
+    Friend AutoShowSetting As SettingValue = NewSetting("AutoShowWhenTaskbarClicked", "Boolean")
+    Friend DefaultCategorySetting As SettingValue = NewSetting("DefaultCategory", "String")
 
     Private Function NewSetting(ByVal ColumnName As String, ByVal ValueType As String) As SettingValue
         Dim oSetting As New SettingValue

@@ -20,9 +20,9 @@ Module Startup
         AppState.Database = New LinkDatabase(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "LinkBlizzard", "LinkBlizzard.db"))
 
         AppState.LoadingWindow.CurrentStatus = "Reading the settings ..."
-        AppState.DockHideMode = CType(DefaultSettings.FifthSetting.Load(AppState.DockPosition.DockNone), AppState.DockPosition)
-        AppState.AutoShowWhenTaskbarClicked = CBool(DefaultSettings.SeventhSetting.Load(False))
-        AppState.DefaultCategory = CStr(DefaultSettings.EighthSetting.Load(String.Empty))
+        AppState.DockHideMode = CType(DefaultSettings.DockHideModeSetting.Load(AppState.DockPosition.DockNone), AppState.DockPosition)
+        AppState.AutoShowWhenTaskbarClicked = CBool(DefaultSettings.AutoShowSetting.Load(False))
+        AppState.DefaultCategory = CStr(DefaultSettings.DefaultCategorySetting.Load(String.Empty))
         AppState.mstrCategory = AppState.DefaultCategory
 
         AppState.LoadingWindow.CurrentStatus = "Finding the browsers ..."

@@ -15,7 +15,7 @@ Public Class frmMain
     Public Sub New()
         InitializeComponent()
         Me.Text = AppInfo.ProductName
-        ApplyButtonPreferences(CInt(DefaultSettings.SecondSetting.Load(140)), CInt(DefaultSettings.ThirdSetting.Load(36)), CBool(DefaultSettings.FirstSetting.Load(False)), CBool(DefaultSettings.FourthSetting.Load(True)))
+        ApplyButtonPreferences(CInt(DefaultSettings.ButtonWidthSetting.Load(140)), CInt(DefaultSettings.ButtonHeightSetting.Load(36)), CBool(DefaultSettings.AutoSizeSetting.Load(False)), CBool(DefaultSettings.AutoScrollSetting.Load(True)))
         LoadCategoryButtons()
     End Sub
 

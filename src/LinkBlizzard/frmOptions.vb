@@ -55,10 +55,10 @@ Public Class frmOptions
         ' within 40-300 for width and 24-80 for height. If nothing is stored, the defaults 140 and
         ' 36 are used. These assignments also resize SampleButton through the ValueChanged
         ' handlers.
-        ButtonWidthInput.Value = CDec(DefaultSettings.SecondSetting.Load(140))
-        ButtonHeightInput.Value = CDec(DefaultSettings.ThirdSetting.Load(36))
-        Dim SavedAutoSize As Boolean = CBool(DefaultSettings.FirstSetting.Load(False))
-        Dim SavedScrollable As Boolean = CBool(DefaultSettings.FourthSetting.Load(True))
+        ButtonWidthInput.Value = CDec(DefaultSettings.ButtonWidthSetting.Load(140))
+        ButtonHeightInput.Value = CDec(DefaultSettings.ButtonHeightSetting.Load(36))
+        Dim SavedAutoSize As Boolean = CBool(DefaultSettings.AutoSizeSetting.Load(False))
+        Dim SavedScrollable As Boolean = CBool(DefaultSettings.AutoScrollSetting.Load(True))
 
         ' The values at open are kept so Cancel can raise them again and undo any preview sent by
         ' Apply.
@@ -150,18 +150,18 @@ Public Class frmOptions
     ''' category are written only when they differ from the current AppContext values.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        DefaultSettings.SecondSetting.Save(ButtonWidthInput.Value, True)
-        DefaultSettings.ThirdSetting.Save(ButtonHeightInput.Value, True)
+        DefaultSettings.ButtonWidthSetting.Save(ButtonWidthInput.Value, True)
+        DefaultSettings.ButtonHeightSetting.Save(ButtonHeightInput.Value, True)
 
-        DefaultSettings.FirstSetting.Save(AutoSizeRadio.Checked, True)
-        DefaultSettings.FourthSetting.Save(AutoScrollCheck.Checked, True)
+        DefaultSettings.AutoSizeSetting.Save(AutoSizeRadio.Checked, True)
+        DefaultSettings.AutoScrollSetting.Save(AutoScrollCheck.Checked, True)
 
         ' ApplyDockHideMode runs only when the mode has changed, and PanelCollapser is shown only
         ' in that case.
         If objApplyMode <> AppContext.DockHideMode Then
 
             AppContext.DockHideMode = objApplyMode
-            DefaultSettings.FifthSetting.Save(AppContext.DockHideMode, True)
+            DefaultSettings.DockHideModeSetting.Save(AppContext.DockHideMode, True)
             AppInfo.MainWindow.ApplyDockHideMode()
             AppInfo.MainWindow.PanelCollapser.Visible = True
         Else
@@ -170,14 +170,14 @@ Public Class frmOptions
 
         If AutoShowTaskbarCheck.Checked <> AppContext.AutoShowWhenTaskbarClicked Then
             AppContext.AutoShowWhenTaskbarClicked = AutoShowTaskbarCheck.Checked
-            DefaultSettings.SeventhSetting.Save(AppContext.AutoShowWhenTaskbarClicked, True)
+            DefaultSettings.AutoShowSetting.Save(AppContext.AutoShowWhenTaskbarClicked, True)
         End If
 
         ' objCategory changes only when a list item is selected, so text typed into the combo that
         ' matches no item is never saved.
         If Not objCategory = AppContext.DefaultCategory Then
             AppContext.DefaultCategory = objCategory
-            DefaultSettings.EighthSetting.Save(AppContext.DefaultCategory, True)
+            DefaultSettings.DefaultCategorySetting.Save(AppContext.DefaultCategory, True)
         End If
 
         Me.Close()

@@ -159,8 +159,8 @@ Public Class MainWindowTests
         Assert.Equal(140, Run(Function() Main.CategoryButtons(0).Width))
         Assert.True(Run(Function() Main.pnlCategories.AutoScroll))
 
-        DefaultSettings.SecondSetting.Save(180, True)
-        DefaultSettings.ThirdSetting.Save(40, True)
+        DefaultSettings.ButtonWidthSetting.Save(180, True)
+        DefaultSettings.ButtonHeightSetting.Save(40, True)
         StartFresh(booKeepData:=True)
         Assert.Equal(New Size(180, 40), Run(Function() AppState.MainWindow.CategoryButtons(4).Size))
     End Sub

@@ -21,12 +21,12 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub ShowsTheSavedOptionsAfterARestart()
-        DefaultSettings.FirstSetting.Save(True, True)
-        DefaultSettings.SecondSetting.Save(160, True)
-        DefaultSettings.FourthSetting.Save(False, True)
-        DefaultSettings.FifthSetting.Save(AppState.DockPosition.DockLeft, True)
-        DefaultSettings.SeventhSetting.Save(True, True)
-        DefaultSettings.EighthSetting.Save("Tools", True)
+        DefaultSettings.AutoSizeSetting.Save(True, True)
+        DefaultSettings.ButtonWidthSetting.Save(160, True)
+        DefaultSettings.AutoScrollSetting.Save(False, True)
+        DefaultSettings.DockHideModeSetting.Save(AppState.DockPosition.DockLeft, True)
+        DefaultSettings.AutoShowSetting.Save(True, True)
+        DefaultSettings.DefaultCategorySetting.Save("Tools", True)
         StartFresh(booKeepData:=True)
 
         Dim oOptions = Open()
