@@ -11,11 +11,11 @@ Module DefaultSettings
     Friend AutoShowSetting As SettingValue = NewSetting("AutoShowWhenTaskbarClicked", "Boolean")
     Friend DefaultCategorySetting As SettingValue = NewSetting("DefaultCategory", "String")
 
-    Private Function NewSetting(ByVal ColumnName As String, ByVal ValueType As String) As SettingValue
+    Private Function NewSetting(ByVal ValueName As String, ByVal ValueType As String) As SettingValue
         Dim oSetting As New SettingValue
-        oSetting.SetDatabasePath(AppState.UserAppPath)
-        oSetting.SetTableName("Options")
-        oSetting.SetColumnName(ColumnName)
+        oSetting.SetKeyPath(AppState.UserAppPath)
+        oSetting.SetSection("Options")
+        oSetting.SetValueName(ValueName)
         oSetting.SetValueType(ValueType)
         Return oSetting
     End Function

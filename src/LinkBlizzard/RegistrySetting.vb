@@ -6,22 +6,22 @@ Friend NotInheritable Class RegistrySetting
     Private sValueName As String
     Private sValueType As String
     Private oValue As Object
-    Public Function GetDatabasePath() As String
+    Public Function GetKeyPath() As String
         Return sKeyPath
     End Function
-    Public Sub SetDatabasePath(ByVal KeyPath As String)
+    Public Sub SetKeyPath(ByVal KeyPath As String)
         sKeyPath = KeyPath
     End Sub
-    Public Function GetTableName() As String
+    Public Function GetSection() As String
         Return sSection
     End Function
-    Public Sub SetTableName(ByVal Section As String)
+    Public Sub SetSection(ByVal Section As String)
         sSection = Section
     End Sub
-    Public Function GetColumnName() As String
+    Public Function GetValueName() As String
         Return sValueName
     End Function
-    Public Sub SetColumnName(ByVal ValueName As String)
+    Public Sub SetValueName(ByVal ValueName As String)
         sValueName = ValueName
     End Sub
     Public Function GetValueType() As String

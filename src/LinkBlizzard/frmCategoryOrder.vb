@@ -33,24 +33,24 @@ Public Class frmCategoryOrder
         End If
         Dim Keyref As String = Globals.SoftwareKey & "\LinkBlizzardv2\CategoryOrder\"
 
-        _widthSetting.SetDatabasePath(Keyref)
-        _widthSetting.SetTableName("category_order")
-        _widthSetting.SetColumnName("X")
+        _widthSetting.SetKeyPath(Keyref)
+        _widthSetting.SetSection("category_order")
+        _widthSetting.SetValueName("X")
         _widthSetting.SetValueType("Integer")
 
-        _heightSetting.SetDatabasePath(Keyref)
-        _heightSetting.SetTableName("category_order")
-        _heightSetting.SetColumnName("Y")
+        _heightSetting.SetKeyPath(Keyref)
+        _heightSetting.SetSection("category_order")
+        _heightSetting.SetValueName("Y")
         _heightSetting.SetValueType("Integer")
 
-        _topSetting.SetDatabasePath(Keyref)
-        _topSetting.SetTableName("category_order")
-        _topSetting.SetColumnName("Top")
+        _topSetting.SetKeyPath(Keyref)
+        _topSetting.SetSection("category_order")
+        _topSetting.SetValueName("Top")
         _topSetting.SetValueType("Integer")
 
-        _leftSetting.SetDatabasePath(Keyref)
-        _leftSetting.SetTableName("category_order")
-        _leftSetting.SetColumnName("Left")
+        _leftSetting.SetKeyPath(Keyref)
+        _leftSetting.SetSection("category_order")
+        _leftSetting.SetValueName("Left")
         _leftSetting.SetValueType("Integer")
         Me.Width = _widthSetting.Load(640)
         Me.Height = _heightSetting.Load(480)

@@ -32,14 +32,14 @@ Public Class frmOptions
         Me.Text = AppInfo.ProductName & " Options"
 
         Dim settingsFile As String = AppInfo.AppCommonSettingsDirectory & "FormPosition.ini"
-        TopSetting.SetDatabasePath(settingsFile)
-        TopSetting.SetTableName("Position")
-        TopSetting.SetColumnName("Top")
+        TopSetting.SetKeyPath(settingsFile)
+        TopSetting.SetSection("Position")
+        TopSetting.SetValueName("Top")
         TopSetting.SetValueType("Integer")
 
-        LeftSetting.SetDatabasePath(settingsFile)
-        LeftSetting.SetTableName("Position")
-        LeftSetting.SetColumnName("Left")
+        LeftSetting.SetKeyPath(settingsFile)
+        LeftSetting.SetSection("Position")
+        LeftSetting.SetValueName("Left")
         LeftSetting.SetValueType("Integer")
 
         Me.Top = CInt(TopSetting.Load(Nothing))

@@ -2,9 +2,9 @@ Public Class SettingTests
 
     Private Shared Function NewSetting(ByVal strValueType As String) As RegistrySetting
         Dim oSetting As New RegistrySetting
-        oSetting.SetDatabasePath("Software\LinkBlizzardTests\")
-        oSetting.SetTableName("Round Trip")
-        oSetting.SetColumnName(strValueType)
+        oSetting.SetKeyPath("Software\LinkBlizzardTests\")
+        oSetting.SetSection("Round Trip")
+        oSetting.SetValueName(strValueType)
         oSetting.SetValueType(strValueType)
         Return oSetting
     End Function
